@@ -1,0 +1,66 @@
+Partial Class FRM_MAIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents bt_PopUpMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents bt_PopUpMenu_Find As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents bt_PopUpMenu_AddSymbolsData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents bt_PopUpMenu_UpdateSymbolsData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents bt_PopUpMenu_Delete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents bt_PopUpMenu_Export As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lbl_BTAddSymbolsDataMessage As System.Windows.Forms.Label
+    Friend WithEvents lbl_BTAddSymbolsMessage As System.Windows.Forms.Label
+    Friend WithEvents lbl_ATAddSymbolsDataMessage As System.Windows.Forms.Label
+    Friend WithEvents lbl_ATAddSymbolsMessage As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_BTAdvQuery As System.Windows.Forms.Label
+    Friend WithEvents rtxt_Search As System.Windows.Forms.RichTextBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents DGV_SingleView As System.Windows.Forms.DataGridView
+    Friend WithEvents cb_TableName As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_TableName As System.Windows.Forms.Label
+    Friend WithEvents SplitTable_PopUpMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents SplitTable_PopUpMenu_Export As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SplitTable_PopUpMenu_Find As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents at_PopUpMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents at_PopUpMenu_Find As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents at_PopUpMenu_AddSymbolsData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents at_PopUpMenu_Update As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents at_PopUpMenu_Delete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents at_PopUpMenu_Export As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SplitTable_PopUpMenu_Delete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents timer_Time As System.Windows.Forms.Timer
+    Friend WithEvents Menu_File As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_File_Exit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Configure As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Configure_ServerTasks As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Configure_ServerMode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Help As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Help_About As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfigureToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MainMenu_File As System.Windows.Forms.ToolStripMenuItem
+
+End Class
