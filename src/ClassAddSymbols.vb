@@ -29,7 +29,12 @@ Public Class ClassAddSymbols
             main_StockList = value
         End Set
     End Property
-    Private Delegate Sub CallClient(DT As String, ThreadName As String, Symbol As String, Index As Integer, Status As String, Note As String)
+    Public Sub New(ByVal ClientApp As Form, ByVal TableName As String, ByVal CallClient As CallClient)
+        m_ClientApp = ClientApp
+        m_TableName = TableName
+        m_CallClient = CallClient
+    End Sub
+    Public Delegate Sub CallClient(DT As String, ThreadName As String, Symbol As String, Index As Integer, Status As String, Note As String)
     Public Sub CallMainClient(DT As String, ThreadName As String, m_Symbol As String, m_Index As Integer, Status As String, Note As String)
         ' Any status other than these three is dropped without reaching the main window.
         Select Case Status

@@ -138,5 +138,11 @@ Public Class ClassAddUpdateSymbolsData
     End Sub
 
 
-    Private Delegate Sub CallClient(ByVal DT As String, ByVal ThreadName As String, ByVal Symbol As String, ByVal Index As Integer, ByVal Message As String, ByVal Note As String)
+    Public Sub New(ByVal ClientApp As Form, ByVal TableName As String, ByVal CallClient As CallClient)
+        m_ClientApp = ClientApp
+        m_TableName = TableName
+        m_CallClient = CallClient
+    End Sub
+
+    Public Delegate Sub CallClient(ByVal DT As String, ByVal ThreadName As String, ByVal Symbol As String, ByVal Index As Integer, ByVal Message As String, ByVal Note As String)
 End Class

@@ -214,4 +214,44 @@ Partial Public Class ClassGetATSymbolData
 
 #End Region
 
+    ''' <summary>
+    ''' Upserts ADVANCETABLE by Symbol: it counts the matching rows, then updates all of them or
+    ''' inserts one. Each column is named by the sKey label of a field and gets the sValue field of
+    ''' the same name as its parameter. m_StatusCode becomes 1 after an update, 2 after an insert
+    ''' and 0 on any database error.
+    ''' </summary>
+    Private Sub RecordAdvanceTableSymbolData(ByVal sValue As StockAttributes, ByVal Symbol As String)
+        Dim c As Integer = 0
+        Dim SQLConnection As New FbConnection(SQLConnectionString)
+        Try
+            Dim SqlCommand0 As New FbCommand("SELECT COUNT(*) FROM ""ADVANCETABLE"" WHERE ""Symbol"" = @Symbol", SQLConnection)
+            SqlCommand0.Parameters.AddWithValue("@Symbol", Symbol)
+            SQLConnection.Open()
+            c = SqlCommand0.ExecuteScalar()
+
+            Dim SqlCommand1 As New FbCommand("", SQLConnection)
+            Dim Columns As New List(Of String)
+            For Each KeyField As Reflection.FieldInfo In GetType(StockKeyAttributes).GetFields()
+                Columns.Add(Chr(34) & KeyField.GetValue(sKey) & Chr(34))
+                SqlCommand1.Parameters.AddWithValue("@P" & Columns.Count, GetType(StockAttributes).GetField(KeyField.Name).GetValue(sValue))
+            Next
+
+            If c >= 1 Then
+                SqlCommand1.CommandText = "UPDATE ""ADVANCETABLE"" SET " & String.Join(",", Columns.Select(Function(Column, i) Column & "=@P" & (i + 1))) & " WHERE ""Symbol""=@Symbol"
+                SqlCommand1.Parameters.AddWithValue("@Symbol", Symbol)
+                SqlCommand1.ExecuteNonQuery()
+                m_StatusCode = 1
+            Else
+                SqlCommand1.CommandText = "INSERT INTO ""ADVANCETABLE"" (" & String.Join(",", Columns) & ") VALUES (" & String.Join(",", Columns.Select(Function(Column, i) "@P" & (i + 1))) & ")"
+                SqlCommand1.ExecuteNonQuery()
+                m_StatusCode = 2
+            End If
+            SQLConnection.Close()
+        Catch ex As Exception
+            m_ErrorMessage = ex.Message
+            m_StatusCode = 0
+            Call Logger(ex.Message & ", StatusCode=" & m_StatusCode)
+        End Try
+    End Sub
+
 End Class

@@ -15,10 +15,15 @@ Public Class ClassStockQuote
     'Declare a local variable for our client (main app form)
     Private m_ClientApp As Form
     'Declare a delegate to be called to get the text back to the client
-    Private Delegate Sub CallClient(ByVal Index As Integer, ByVal sQuote As StockQuoteAttributes, ByVal Message As String, ByVal Note As String)
+    Public Delegate Sub CallClient(ByVal Index As Integer, ByVal sQuote As StockQuoteAttributes, ByVal Message As String, ByVal Note As String)
     Private m_CallClient As CallClient
     Private m_Symbol As String
     Private m_Index As Integer
+
+    Public Sub New(ByVal ClientApp As Form, ByVal CallClient As CallClient)
+        m_ClientApp = ClientApp
+        m_CallClient = CallClient
+    End Sub
 
     ''' <summary>
     ''' A 1-based Collection of symbol strings. GetData needs it set; if it is Nothing, the loop

@@ -452,6 +452,45 @@ Partial Public Class FRM_MAIN
 
     End Sub
 
+    ''' <summary>
+    ''' Updates the data of every symbol stored in BASICTABLE on a new thread. Each symbol is
+    ''' reported to GetBTAutoUpdateSymbolsDataMessage, which puts the caption back on the last one.
+    ''' </summary>
+    Public Sub AutoUpdateBasicStockTable()
+        oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, sBASICTABLE, AddressOf GetBTAutoUpdateSymbolsDataMessage)
+        oAddUpdateSymbolsData.StockList = GetTableSymbols(sBASICTABLE)
+        iBTAutoUpdateSymbols = oAddUpdateSymbolsData.StockList.Count
+        tBTAutoUpdateSymbolsData = New Thread(AddressOf oAddUpdateSymbolsData.GetData)
+        tBTAutoUpdateSymbolsData.Name = tBTAutoUpdateSymbolsDataName
+        btn_UpdateBasicDBTable.Text = "Cancel Update"
+        tBTAutoUpdateSymbolsData.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Same as AutoUpdateBasicStockTable, for ADVANCETABLE, reporting to
+    ''' GetATAutoUpdateSymbolsDataMessage.
+    ''' </summary>
+    Public Sub AutoUpdateAdvanceStockTable()
+        oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, sADVANCETABLE, AddressOf GetATAutoUpdateSymbolsDataMessage)
+        oAddUpdateSymbolsData.StockList = GetTableSymbols(sADVANCETABLE)
+        iATAutoUpdateSymbols = oAddUpdateSymbolsData.StockList.Count
+        tATAutoUpdateSymbolsData = New Thread(AddressOf oAddUpdateSymbolsData.GetData)
+        tATAutoUpdateSymbolsData.Name = tATAutoUpdateSymbolsDataName
+        btn_UpdateAdvanceDBTable.Text = "Cancel Update"
+        tATAutoUpdateSymbolsData.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Every "Symbol" stored in the table, in a 1-based Collection.
+    ''' </summary>
+    Private Function GetTableSymbols(ByVal TableName As String) As Collection
+        Dim cSymbols As New Collection
+        For Each row As DataRow In GetBasicQueryResult("SELECT ""Symbol"" FROM """ & TableName & """").Rows
+            cSymbols.Add(row(0).ToString)
+        Next
+        Return cSymbols
+    End Function
+
 #End Region
 
 End Class

@@ -18,7 +18,7 @@ Public Class ClassStockSplits
     ''' Arguments match CallMainClient so the form's handler receives the same progress, split,
     ''' status and note.
     ''' </summary>
-    Private Delegate Sub CallClient(ByVal currentcount As Integer, ByVal totalcount As Integer, ByVal Split As StockSplitsAttributes, ByVal Message As String, ByVal Note As String)
+    Public Delegate Sub CallClient(ByVal currentcount As Integer, ByVal totalcount As Integer, ByVal Split As StockSplitsAttributes, ByVal Message As String, ByVal Note As String)
 
 
     'Stock Split Class Variables
@@ -30,6 +30,11 @@ Public Class ClassStockSplits
     Private yy As String
     Private currentcount As Integer
     Private totalcount As Integer
+
+    Public Sub New(ByVal ClientApp As Form, ByVal CallClient As CallClient)
+        m_ClientApp = ClientApp
+        m_CallClient = CallClient
+    End Sub
 
     Public Property StockList() As Collection
         Get
