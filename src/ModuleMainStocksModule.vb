@@ -38,12 +38,12 @@ Module ModuleMainStocksModule
     ''' <summary>
     ''' This differs from the client-server string only in ServerType, 1 here and 0 there.
     ''' </summary>
-    Public SQLConnectionString_Embedded As String = "User=STOCKMASTER;Password=YOUR_DB_PASSWORD;Database=Database=127.0.0.1:C:\Stocks LanriDor\Data\DB\DBLive\STOCKS_DATABASE.FDB;DataSource=localhost; Port=3050;Dialect=3; Charset=UTF8;Role=;Connection lifetime=15;Pooling=true; MinPoolSize=0;MaxPoolSize=50;Packet Size=16384;ServerType=1;"
+    Public SQLConnectionString_Embedded As String = "User=STOCKMASTER;Password=YOUR_DB_PASSWORD;Database=127.0.0.1:C:\Stocks LanriDor\Data\DB\DBLive\STOCKS_DATABASE.FDB;DataSource=localhost; Port=3050;Dialect=3; Charset=UTF8;Role=;Connection lifetime=15;Pooling=true; MinPoolSize=0;MaxPoolSize=50;Packet Size=16384;ServerType=1;"
 
 Public ServerMode As String = Nothing
 Sub ExportToCSVFile(ByRef dgv As DataGridView)
     ' Ticks make each export file name distinct.
-    Dim sFileName As String = My.Computer.FileSystem.CurrentDirectory + ".\Data\Output\Stocks_Table_" + DateAndTime.Now.Ticks.ToString + ".csv"
+    Dim sFileName As String = My.Computer.FileSystem.CurrentDirectory + "\Data\Output\Stocks_Table_" + DateAndTime.Now.Ticks.ToString + ".csv"
     Dim sb As New StringBuilder
     Try
         Dim Answer As String = MessageBox.Show("Export current data table to CSV file?",

@@ -1,0 +1,13 @@
+#!/usr/bin/env bash
+# Installs what the program needs, builds it with its tests and runs them all: under Xvfb (unless
+# DISPLAY is set), against the real Firebird server.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+dotnet build tests/StocksLanriDor.Tests
+bash scripts/setup.sh tests/StocksLanriDor.Tests/bin/Debug/net48
+if [ -z "${DISPLAY:-}" ]; then
+    pgrep -f "Xvfb :99" >/dev/null || { Xvfb :99 -screen 0 1600x1000x24 >/dev/null 2>&1 & sleep 2; }
+    export DISPLAY=:99
+fi
+export MONO_IOMAP=all FIREBIRD="$PWD/.firebird"
+dotnet test tests/StocksLanriDor.Tests --no-build

@@ -1,0 +1,118 @@
+''' <summary>
+''' Starts the program once for the whole run as users do: its own entry point on an STA thread,
+''' which creates and shows the main form. Tests act on the UI thread through OnUi and answer the
+''' program's modal dialogs (message boxes, input and file dialogs) through the dialog helpers.
+''' </summary>
+Public Module AppHost
+
+    Private m_Main As FRM_MAIN
+    Private ReadOnly StartLock As New Object
+
+    Public ReadOnly Property Main As FRM_MAIN
+        Get
+            SyncLock StartLock
+                If m_Main Is Nothing Then Start()
+            End SyncLock
+            Return m_Main
+        End Get
+    End Property
+
+    Private Sub Start()
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Dim ui As New Thread(Sub() GetType(FRM_MAIN).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}}))
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        m_Main = WaitFor(Function() Application.OpenForms.OfType(Of FRM_MAIN)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible))
+    End Sub
+
+    ''' <summary>
+    ''' Polls until the function gives something other than Nothing, for at most the timeout.
+    ''' </summary>
+    Public Function WaitFor(Of T As Class)(getter As Func(Of T), Optional seconds As Integer = 30) As T
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do
+            Dim value As T = Nothing
+            Try
+                value = getter()
+            Catch ex As InvalidOperationException
+            End Try
+            If value IsNot Nothing Then Return value
+            If Now > until Then Throw New TimeoutException("Timed out waiting")
+            Thread.Sleep(100)
+        Loop
+    End Function
+
+    Public Sub WaitUntil(condition As Func(Of Boolean), Optional seconds As Integer = 30)
+        WaitFor(Function() If(condition(), "", Nothing), seconds)
+    End Sub
+
+    Public Function OnUi(Of T)(f As Func(Of T)) As T
+        Return CType(Main.Invoke(f), T)
+    End Function
+
+    Public Sub OnUi(a As Action)
+        Main.Invoke(a)
+    End Sub
+
+    ''' <summary>
+    ''' Finds a control of the main form by its name.
+    ''' </summary>
+    Public Function Ctl(Of T As Control)(name As String) As T
+        Return OnUi(Function() CType(Main.Controls.Find(name, True).First(), T))
+    End Function
+
+    ''' <summary>
+    ''' Shows the tab that holds the control and clicks it, as a user would.
+    ''' </summary>
+    Public Sub Click(name As String)
+        OnUi(Sub()
+                 Dim c As Control = Main.Controls.Find(name, True).First()
+                 Dim p As Control = c.Parent
+                 Do Until p Is Nothing
+                     If TypeOf p Is TabPage Then Main.TabControl1.SelectedTab = CType(p, TabPage)
+                     p = p.Parent
+                 Loop
+                 CType(c, Button).PerformClick()
+             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Starts the action on the UI thread without waiting, so that a test can answer the modal
+    ''' dialogs it opens; Finish waits for it.
+    ''' </summary>
+    Public Function Begin(a As Action) As IAsyncResult
+        Return Main.BeginInvoke(a)
+    End Function
+
+    Public Sub Finish(started As IAsyncResult)
+        Main.EndInvoke(started)
+    End Sub
+
+    ''' <summary>
+    ''' Waits for the next modal dialog (any visible form besides the main one) and gives it.
+    ''' </summary>
+    Public Function NextDialog() As Form
+        Return WaitFor(Function() OnUi(Function() Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f IsNot Main AndAlso f.Visible AndAlso f.Modal)))
+    End Function
+
+    ''' <summary>
+    ''' The texts of a dialog's labels, joined; for a message box, its message.
+    ''' </summary>
+    Public Function DialogText(dialog As Form) As String
+        Return OnUi(Function() String.Join(" ", Descendants(dialog).Select(Function(c) c.Text)))
+    End Function
+
+    ''' <summary>
+    ''' Clicks the dialog's button with this caption (the mnemonic "&amp;" aside).
+    ''' </summary>
+    Public Sub Answer(dialog As Form, caption As String)
+        OnUi(Sub() Descendants(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption).PerformClick())
+        WaitUntil(Function() OnUi(Function() Not dialog.Visible))
+    End Sub
+
+    Private Function Descendants(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Descendants(c)))
+    End Function
+
+End Module
