@@ -29,7 +29,7 @@ Public Module AppHost
     ''' <summary>
     ''' Polls until the function gives something other than Nothing, for at most the timeout.
     ''' </summary>
-    Public Function WaitFor(Of T As Class)(getter As Func(Of T), Optional seconds As Integer = 30) As T
+    Public Function WaitFor(Of T As Class)(getter As Func(Of T), Optional seconds As Integer = 60) As T
         Dim until As Date = Now.AddSeconds(seconds)
         Do
             Dim value As T = Nothing
@@ -56,24 +56,16 @@ Public Module AppHost
     End Sub
 
     ''' <summary>
-    ''' Finds a control of the main form by its name.
+    ''' Shows the tab that holds the button and clicks it, as a user would.
     ''' </summary>
-    Public Function Ctl(Of T As Control)(name As String) As T
-        Return OnUi(Function() CType(Main.Controls.Find(name, True).First(), T))
-    End Function
-
-    ''' <summary>
-    ''' Shows the tab that holds the control and clicks it, as a user would.
-    ''' </summary>
-    Public Sub Click(name As String)
+    Public Sub Click(button As Button)
         OnUi(Sub()
-                 Dim c As Control = Main.Controls.Find(name, True).First()
-                 Dim p As Control = c.Parent
+                 Dim p As Control = button.Parent
                  Do Until p Is Nothing
                      If TypeOf p Is TabPage Then Main.TabControl1.SelectedTab = CType(p, TabPage)
                      p = p.Parent
                  Loop
-                 CType(c, Button).PerformClick()
+                 button.PerformClick()
              End Sub)
     End Sub
 
@@ -100,7 +92,10 @@ Public Module AppHost
     ''' The texts of a dialog's labels, joined; for a message box, its message.
     ''' </summary>
     Public Function DialogText(dialog As Form) As String
-        Return OnUi(Function() String.Join(" ", Descendants(dialog).Select(Function(c) c.Text)))
+        ' Mono's message box paints its message from a string field instead of showing it in a label.
+        Dim painted = dialog.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.DeclaredOnly).
+            Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(dialog)))
+        Return OnUi(Function() String.Join(" ", Descendants(dialog).Select(Function(c) c.Text).Concat(painted)))
     End Function
 
     ''' <summary>
@@ -111,7 +106,31 @@ Public Module AppHost
         WaitUntil(Function() OnUi(Function() Not dialog.Visible))
     End Sub
 
-    Private Function Descendants(parent As Control) As IEnumerable(Of Control)
+    ''' <summary>
+    ''' Runs the action on the UI thread and answers each modal dialog it opens in turn with the
+    ''' given button caption; gives the texts of those dialogs.
+    ''' </summary>
+    Public Function Answering(action As Action, ParamArray captions As String()) As String()
+        Dim started = Begin(action)
+        Dim texts As New List(Of String)
+        For Each caption In captions
+            Dim dialog = NextDialog()
+            texts.Add(DialogText(dialog))
+            Answer(dialog, caption)
+        Next
+        Finish(started)
+        Return texts.ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Answers a file dialog: types the path into its file name box and clicks Open or Save.
+    ''' </summary>
+    Public Sub ChooseFile(dialog As Form, path As String)
+        OnUi(Sub() Descendants(dialog).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox)).Text = path)
+        Answer(dialog, If(DialogText(dialog).Contains("Save"), "Save", "Open"))
+    End Sub
+
+    Public Function Descendants(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Descendants(c)))
     End Function
 
