@@ -130,6 +130,21 @@ Public Module AppHost
         Answer(dialog, If(DialogText(dialog).Contains("Save"), "Save", "Open"))
     End Sub
 
+    ''' <summary>
+    ''' Types the text into the dialog's text box (an input box) and clicks the button.
+    ''' </summary>
+    Public Sub TypeAndAnswer(dialog As Form, text As String, caption As String)
+        OnUi(Sub() Descendants(dialog).OfType(Of TextBox)().First().Text = text)
+        Answer(dialog, caption)
+    End Sub
+
+    ''' <summary>
+    ''' The newest file in the folder of the program's output folder, after the given time.
+    ''' </summary>
+    Public Function NewestFile(folder As String, since As Date) As String
+        Return WaitFor(Function() New DirectoryInfo(Path.Combine(Environment.CurrentDirectory, folder)).GetFiles().Where(Function(f) f.LastWriteTime >= since AndAlso f.Length > 0).OrderBy(Function(f) f.LastWriteTime).Select(Function(f) f.FullName).LastOrDefault(), 10)
+    End Function
+
     Public Function Descendants(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Descendants(c)))
     End Function

@@ -124,4 +124,53 @@ Public Class ManageMainDataTests
         Assert.Equal(OnUi(Function() Main.DGV_Main.Rows(1).Cells(2).Value.ToString()), singleView("Company Name"))
     End Sub
 
+    <Fact>
+    Public Sub PopUpFindShowsTheMatchingRows()
+        ShowBasicTable()
+        Dim started = Begin(Sub() Main.bt_PopUpMenu_Find.PerformClick())
+        TypeAndAnswer(NextDialog(), "msf", "OK")
+        Finish(started)
+        Assert.Equal({"MSFT"}, GridColumn(Main.DGV_Main, "Symbol"))
+    End Sub
+
+    <Fact>
+    Public Sub PopUpSelectAllAndDeleteSelectionRemoveTheRowsAndRefreshShowsTheTable()
+        ShowBasicTable()
+        OnUi(Sub()
+                 Main.DGV_Main.ClearSelection()
+                 Main.DGV_Main.Rows(0).Selected = True
+                 Main.DGV_Main.Focus()
+             End Sub)
+        Dim kept = GridColumn(Main.DGV_Main, "Symbol").Skip(1).OrderBy(Function(s) s).ToArray()
+        Assert.Contains("Permanently delete the selection?", Answering(Sub() Main.bt_PopUpMenu_Delete.PerformClick(), "Yes")(0))
+        Assert.Equal(kept, GridColumn(Main.DGV_Main, "Symbol").OrderBy(Function(s) s))
+
+        OnUi(Sub() Main.bt_PopUpMenu_SelectAll.PerformClick())
+        Assert.Equal(2, OnUi(Function() Main.DGV_Main.SelectedRows.Count))
+        OnUi(Sub() Main.DGV_Main.Focus())
+        Answering(Sub() Main.bt_PopUpMenu_Delete.PerformClick(), "Yes")
+        Assert.Empty(GridColumn(Main.DGV_Main, "Symbol"))
+        Assert.Equal(0, Scalar("SELECT COUNT(*) FROM ""BASICTABLE"""))
+
+        SeedBasicTable("IBM", "International Business Machines")
+        OnUi(Sub() Main.bt_PopUpMenu_RefreshTable.PerformClick())
+        Assert.Equal({"IBM"}, GridColumn(Main.DGV_Main, "Symbol"))
+    End Sub
+
+    <Fact>
+    Public Sub PopUpExportAndSingleViewExportWriteCsvFiles()
+        ShowBasicTable()
+        Dim since = Now.AddSeconds(-1)
+        Dim messages = Answering(Sub() Main.bt_PopUpMenu_Export.PerformClick(), "Yes", "OK")
+        Assert.Contains("exported to CSV file successfully", messages(1))
+        Dim lines = File.ReadAllLines(NewestFile("Data/Output", since))
+        Assert.StartsWith("ID,Date/Time,Company Name,Symbol,", lines(0))
+        Assert.Equal(4, lines.Count(Function(l) l <> ""))
+
+        OnUi(Sub() Main.DGV_Main.CurrentCell = Main.DGV_Main.Rows(0).Cells(3))
+        since = Now.AddSeconds(-1)
+        Answering(Sub() Main.SingleView_PopUpMenu_ExportTable.PerformClick(), "Yes", "OK")
+        Assert.StartsWith("Header,Value,", File.ReadAllLines(NewestFile("Data/Output", since))(0))
+    End Sub
+
 End Class
