@@ -145,6 +145,14 @@ Public Module AppHost
         Return WaitFor(Function() New DirectoryInfo(Path.Combine(Environment.CurrentDirectory, folder)).GetFiles().Where(Function(f) f.LastWriteTime >= since AndAlso f.Length > 0).OrderBy(Function(f) f.LastWriteTime).Select(Function(f) f.FullName).LastOrDefault(), 10)
     End Function
 
+    ''' <summary>
+    ''' Right-clicks the grid, as a user opens its pop-up menu.
+    ''' </summary>
+    Public Sub RightClick(grid As DataGridView)
+        OnUi(Sub() grid.GetType().GetMethod("OnMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                 Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, 300, 20, 0)}))
+    End Sub
+
     Public Function Descendants(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Descendants(c)))
     End Function
