@@ -10,4 +10,4 @@ if [ -z "${DISPLAY:-}" ]; then
     export DISPLAY=:99
 fi
 export MONO_IOMAP=all FIREBIRD="$PWD/.firebird"
-dotnet test tests/StocksLanriDor.Tests --no-build
+timeout 2400 dotnet test tests/StocksLanriDor.Tests --no-build

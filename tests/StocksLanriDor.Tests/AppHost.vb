@@ -56,17 +56,24 @@ Public Module AppHost
     End Sub
 
     ''' <summary>
-    ''' Shows the tab that holds the button and clicks it, as a user would.
+    ''' Shows the tab that holds the control, as a user does before using it.
     ''' </summary>
-    Public Sub Click(button As Button)
+    Public Sub ShowTabOf(control As Control)
         OnUi(Sub()
-                 Dim p As Control = button.Parent
+                 Dim p As Control = control.Parent
                  Do Until p Is Nothing
                      If TypeOf p Is TabPage Then Main.TabControl1.SelectedTab = CType(p, TabPage)
                      p = p.Parent
                  Loop
-                 button.PerformClick()
              End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the tab that holds the button and clicks it, as a user would.
+    ''' </summary>
+    Public Sub Click(button As Button)
+        ShowTabOf(button)
+        OnUi(Sub() button.PerformClick())
     End Sub
 
     ''' <summary>
