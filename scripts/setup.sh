@@ -37,6 +37,10 @@ if [ ! -f "$database" ]; then
     isql-fb -q -i "$root/src/Database/STOCKS_DATABASE.sql"
 fi
 
+# An embedded restore recreates the file as root; the setgid folder keeps it in the server's group.
+chmod g+s "$(dirname "$database")"
+chgrp firebird "$database"
+
 fbclient=$(ldconfig -p | awk '/libfbclient\.so\.2 /{print $NF; exit}')
 fblib=$(dirname "$(ls -d /usr/lib/*/firebird/3.0/plugins | head -n 1)")
 mkdir -p "$root/.firebird"

@@ -1,10 +1,12 @@
 #!/usr/bin/env bash
 # Installs what the program needs, builds it and starts it from its output folder on the current
-# DISPLAY.
+# DISPLAY, with the stub finance web server as its web proxy.
 set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build src
+dotnet build stubs/FinanceWebServer
 bash scripts/setup.sh src/bin/Debug/net48
-export MONO_IOMAP=all FIREBIRD="$PWD/.firebird"
+bash scripts/webserver.sh
+export MONO_IOMAP=all FIREBIRD="$PWD/.firebird" http_proxy=http://127.0.0.1:8931
 cd src/bin/Debug/net48
 exec mono StocksLanriDor.exe

@@ -534,6 +534,34 @@ Partial Public Class FRM_MAIN
 
     End Sub
 
+    ''' <summary>
+    ''' Fetches the quotes of the symbols typed in txt_Quote (at most three, one a panel) on a new
+    ''' thread; DisplayQuote fills each panel and enables the input again after the last one.
+    ''' </summary>
+    Private Sub btn_GetQuote_Click(sender As Object, e As EventArgs) Handles btn_GetQuote.Click
+        Dim cSymbols As New Collection
+
+        Try
+            For Each sSymbol As String In txt_Quote.Text.Split(New Char() {" "c, ","c, ";"c}, StringSplitOptions.RemoveEmptyEntries)
+                If cSymbols.Count < 3 Then cSymbols.Add(UCase(sSymbol))
+            Next
+            If cSymbols.Count = 0 Then
+                MessageBox.Show("Please enter a stock symbol!", "Get Quote", MessageBoxButtons.OK)
+                Exit Sub
+            End If
+
+            iTotalQuote = cSymbols.Count
+            txt_Quote.Enabled = False
+            btn_GetQuote.Enabled = False
+            oQuote = New ClassStockQuote(Me, AddressOf DisplayQuote)
+            oQuote.StockList = cSymbols
+            tQuote = New Thread(AddressOf oQuote.GetData)
+            tQuote.Start()
+        Catch ex As Exception
+            Logger("btn_GetQuote_Click()_Exception Error=" & ex.Message)
+        End Try
+    End Sub
+
     Private Sub txt_Quote_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_Quote.KeyPress
 
         Try
@@ -655,7 +683,7 @@ Partial Public Class FRM_MAIN
 
 #Region "...TabControl.."
 
-    Private Sub TabControl1_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub TabControl1_MouseClick(sender As Object, e As MouseEventArgs) Handles TabControl1.Click
 
         Dim SplitdTable As New DataTable, sMonthYear As String
         Dim dt As DateTime

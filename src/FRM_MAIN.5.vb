@@ -174,6 +174,25 @@ Partial Public Class FRM_MAIN
 
 #End Region
 
+    ''' <summary>
+    ''' Fetches the split calendar of the month and year chosen on a new thread; each split is
+    ''' reported to GetSplitDataMessage, which enables the lists and puts the caption back.
+    ''' </summary>
+    Private Sub btn_GetSplitData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_GetSplitData.Click
+        Try
+            oSTSymbols = New ClassStockSplits(Me, AddressOf GetSplitDataMessage)
+            oSTSymbols.Month = Trim(cb_Month.Text)
+            oSTSymbols.Year = Trim(cb_Year.Text)
+            cb_Month.Enabled = False
+            cb_Year.Enabled = False
+            btn_GetSplitData.Text = "Getting Split Data..."
+            tSTAddSymbols = New Threading.Thread(AddressOf oSTSymbols.GetData)
+            tSTAddSymbols.Start()
+        Catch ex As Exception
+            Logger("btn_GetSplitData_Click()_Exception Error=" & ex.Message)
+        End Try
+    End Sub
+
     Public Sub GetSplitDataMessage(ByVal currentcount As Integer, ByVal totalcount As Integer, ByVal Split As ClassStockSplits.StockSplitsAttributes, ByVal Message As String, ByVal Note As String)
         Dim dt As New DataTable
 

@@ -85,6 +85,7 @@ Public Module AppHost
     End Function
 
     Public Sub Finish(started As IAsyncResult)
+        If Not started.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("The action is still running")
         Main.EndInvoke(started)
     End Sub
 
@@ -109,7 +110,8 @@ Public Module AppHost
     ''' Clicks the dialog's button with this caption (the mnemonic "&amp;" aside).
     ''' </summary>
     Public Sub Answer(dialog As Form, caption As String)
-        OnUi(Sub() Descendants(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption).PerformClick())
+        Dim button = OnUi(Function() Descendants(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption))
+        Main.BeginInvoke(New Action(AddressOf button.PerformClick))
         WaitUntil(Function() OnUi(Function() Not dialog.Visible))
     End Sub
 

@@ -10,7 +10,7 @@ Public Module Db
     ''' Opens a connection with the string the started program chose.
     ''' </summary>
     Private Function OpenConnection() As FbConnection
-        Dim connection As New FbConnection(OnUi(Function() SQLConnectionString))
+        Dim connection As New FbConnection(OnUi(Function() SQLConnectionString) & "Pooling=false;")
         connection.Open()
         Return connection
     End Function

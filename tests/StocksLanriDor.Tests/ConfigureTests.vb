@@ -1,0 +1,95 @@
+Imports System.Globalization
+
+Public Class ConfigureTests
+
+    Private Shared Function ServerModeDialog() As Tuple(Of IAsyncResult, Form)
+        Dim started = Begin(Sub() Main.MainMenu_Configure_ServerMode.PerformClick())
+        Return Tuple.Create(started, NextDialog())
+    End Function
+
+    <Fact>
+    Public Sub ServerModeShowsTheStoredModeAndKeepsItOnCancel()
+        Dim opened = ServerModeDialog()
+        Assert.True(OnUi(Function() Stocks_LanriDor.My.MyProject.Forms.FRM_SERVERMODE.RadioButton_Embedded.Checked))
+        Assert.Contains("Embedded", DialogText(opened.Item2))
+        OnUi(Sub() Stocks_LanriDor.My.MyProject.Forms.FRM_SERVERMODE.RadioButton_ClientServer.Checked = True)
+        Answer(opened.Item2, "Cancel")
+        Finish(opened.Item1)
+        Assert.Equal(SQLConnectionString_Embedded, OnUi(Function() SQLConnectionString))
+    End Sub
+
+    ''' <summary>
+    ''' Opens Configure > Server Tasks as on its first opening in the program (the dialog loads
+    ''' the schedules once, when it is created).
+    ''' </summary>
+    Private Shared Function ServerTasksDialog(Optional fresh As Boolean = True) As Tuple(Of IAsyncResult, Form)
+        If fresh Then OnUi(Sub() Stocks_LanriDor.My.MyProject.Forms.FRM_DBTASKSDIALOG = Nothing)
+        Dim started = Begin(Sub() Main.MainMenu_Configure_ServerTasks.PerformClick())
+        Return Tuple.Create(started, NextDialog())
+    End Function
+
+    <Fact>
+    Public Sub ServerTasksShowsBothSchedulesChecksTheMinuteAndSaves()
+        Exec("UPDATE ""DBBACKUPSCHEDULE"" SET ""WEEKLY""='Y', ""DAYOFWEEK""='Monday', ""HOUR""='03', ""MINUTE""='05', ""AMPM""='AM'")
+        Exec("UPDATE ""DBUPDATESCHEDULE"" SET ""WEEKLY""='N', ""DAYOFWEEK""='Friday', ""HOUR""='11', ""MINUTE""='30', ""AMPM""='PM'")
+        Dim opened = ServerTasksDialog()
+        Dim dialog = OnUi(Function() Stocks_LanriDor.My.MyProject.Forms.FRM_DBTASKSDIALOG)
+        Assert.Equal({"Monday", "03", "05", "AM"}, OnUi(Function() {dialog.currentsbkchedule_dayofweek.Text, dialog.currentbkschedule_hour.Text, dialog.currentbkschedule_minute.Text, dialog.currentbkschedule_AMPM.Text}))
+        Assert.True(OnUi(Function() dialog.currentbkschedule_weekly.Checked And dialog.setsbkchedule_weekly.Checked))
+        Assert.Equal({"Friday", "11", "30", "PM"}, OnUi(Function() {dialog.setsupdatechedule_dayofweek.Text, dialog.setsupdatechedule_hour.Text, dialog.setsupdatechedule_minute.Text, dialog.setsupdatechedule_AMPM.Text}))
+
+        OnUi(Sub() dialog.setsbkchedule_minute.Text = "75")
+        Dim message = Answering(Sub() dialog.btn_OK.PerformClick(), "OK")(0)
+        Assert.Contains("valid database backup minute value", message)
+        OnUi(Sub()
+                 dialog.setsbkchedule_minute.Text = "7"
+                 dialog.setsupdatechedule_minute.Text = "x"
+             End Sub)
+        Assert.Contains("valid database update minute value", Answering(Sub() dialog.btn_OK.PerformClick(), "OK")(0))
+        Assert.Equal("05", Scalar("SELECT ""MINUTE"" FROM ""DBBACKUPSCHEDULE"""))
+
+        OnUi(Sub()
+                 dialog.setsupdatechedule_minute.Text = "45"
+                 dialog.setsupdatechedule_weekly.Checked = True
+             End Sub)
+        Answer(opened.Item2, "OK")
+        Finish(opened.Item1)
+        Assert.Equal("07", Scalar("SELECT ""MINUTE"" FROM ""DBBACKUPSCHEDULE"""))
+        Assert.Equal("Y45", Scalar("SELECT ""WEEKLY"" || ""MINUTE"" FROM ""DBUPDATESCHEDULE"""))
+
+        opened = ServerTasksDialog(fresh:=False)
+        OnUi(Sub() dialog.setsbkchedule_minute.Text = "59")
+        Answer(opened.Item2, "Cancel")
+        Finish(opened.Item1)
+        Assert.Equal("07", Scalar("SELECT ""MINUTE"" FROM ""DBBACKUPSCHEDULE"""))
+    End Sub
+
+    ''' <summary>
+    ''' Saves the schedule of the table for this minute of a US clock.
+    ''' </summary>
+    Public Shared Sub ScheduleNow(table As String)
+        Dim clock = Date.Now.ToString("dddd|hh|mm|tt", CultureInfo.GetCultureInfo("en-US")).Split("|"c)
+        Exec("UPDATE """ & table & """ SET ""WEEKLY""='Y', ""DAYOFWEEK""=@p0, ""HOUR""=@p1, ""MINUTE""=@p2, ""AMPM""=@p3", clock(0), clock(1), clock(2), clock(3))
+    End Sub
+
+    <Fact>
+    Public Sub CheckBackupTimeBacksUpAtTheSavedTime()
+        ' The dialog's timer runs the check; the clock reads AM/PM as on a US system (the culture
+        ' is set inside the call, since Invoke brings the calling thread's culture along).
+        OnUi(Sub() Stocks_LanriDor.My.MyProject.Forms.FRM_DBTASKSDIALOG = Nothing)
+        ScheduleNow("DBBACKUPSCHEDULE")
+        Try
+            Dim since = Now.AddSeconds(-1)
+            OnUi(Sub()
+                     Dim culture = Thread.CurrentThread.CurrentCulture
+                     Thread.CurrentThread.CurrentCulture = CultureInfo.GetCultureInfo("en-US")
+                     Stocks_LanriDor.My.MyProject.Forms.FRM_DBTASKSDIALOG.CheckBackupTime()
+                     Thread.CurrentThread.CurrentCulture = culture
+                 End Sub)
+            Assert.Contains("STOCKS_DATABASE.", NewestFile(".", since))
+        Finally
+            Exec("UPDATE ""DBBACKUPSCHEDULE"" SET ""WEEKLY""='N'")
+        End Try
+    End Sub
+
+End Class
