@@ -1,0 +1,186 @@
+Imports System.IO
+Imports System.Threading
+
+Partial Public Class FRM_MAIN
+    Inherits System.Windows.Forms.Form
+
+#Region " Load Data Tab "
+
+    Private Sub btn_BTAddSymbols_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_BTAddSymbols.Click
+        Dim cSymbols As Collection = ChooseSymbolListFile(lbl_BTAddSymbolsSource)
+        If cSymbols Is Nothing Then Exit Sub
+
+        oAddSymbols = New ClassAddSymbols(Me, sBASICTABLE, AddressOf GetBTAddSymbolsMessage)
+        oAddSymbols.StockList = cSymbols
+        iBTTotalAddSymbols = cSymbols.Count
+        btn_BTAddSymbols.Text = "Adding Symbols..."
+        tBTAddSymbols = StartWorker(AddressOf oAddSymbols.GetData, tBTAddSymbolsName)
+    End Sub
+
+    Private Sub btn_ATAddSymbols_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ATAddSymbols.Click
+        Dim cSymbols As Collection = ChooseSymbolListFile(lbl_ATAddSymbolsSource)
+        If cSymbols Is Nothing Then Exit Sub
+
+        oAddSymbols = New ClassAddSymbols(Me, sADVANCETABLE, AddressOf GetATAddSymbolsMessage)
+        oAddSymbols.StockList = cSymbols
+        iATTotalAddSymbols = cSymbols.Count
+        btn_ATAddSymbols.Text = "Adding Symbols..."
+        tATAddSymbols = StartWorker(AddressOf oAddSymbols.GetData, tATAddSymbolsName)
+    End Sub
+
+    Private Sub btn_BTAddSymbolsData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_BTAddSymbolsData.Click
+        Dim cSymbols As Collection = ChooseSymbolListFile(lbl_BTAddSymbolsDataSource)
+        If cSymbols Is Nothing Then Exit Sub
+
+        oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, sBASICTABLE, AddressOf GetBTAddSymbolsDataMessage)
+        oAddUpdateSymbolsData.StockList = cSymbols
+        iBTTotalAddSymbolsData = cSymbols.Count
+        btn_BTAddSymbolsData.Text = "Adding Symbols && Data..."
+        tBTAddSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tBTAddSymbolsDataName)
+    End Sub
+
+    Private Sub btn_ATAddSymbolsData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ATAddSymbolsData.Click
+        Dim cSymbols As Collection = ChooseSymbolListFile(lbl_ATAddSymbolsDataSource)
+        If cSymbols Is Nothing Then Exit Sub
+
+        oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, sADVANCETABLE, AddressOf GetATAddSymbolsDataMessage)
+        oAddUpdateSymbolsData.StockList = cSymbols
+        iATTotalAddSymbolsData = cSymbols.Count
+        btn_ATAddSymbolsData.Text = "Adding Symbols && Data..."
+        tATAddSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tATAddSymbolsDataName)
+    End Sub
+
+    ''' <summary>
+    ''' Lets the user pick a symbol list file (one symbol a line) and shows its path in the label.
+    ''' Gives Nothing when the dialog is cancelled or the file holds no symbol.
+    ''' </summary>
+    Private Function ChooseSymbolListFile(ByVal lblSource As Label) As Collection
+        Dim oFD As New OpenFileDialog
+        Dim cSymbols As New Collection
+
+        Try
+            oFD.InitialDirectory = input_iFileLocation
+            oFD.Filter = "All files (*.*)|*.*"
+            If oFD.ShowDialog() <> DialogResult.OK Then Return Nothing
+
+            lblSource.Text = oFD.FileName
+            For Each sLine As String In File.ReadAllLines(oFD.FileName)
+                If Trim(sLine) <> "" Then cSymbols.Add(Trim(sLine))
+            Next
+            If cSymbols.Count = 0 Then Return Nothing
+            Return cSymbols
+        Catch ex As Exception
+            Logger("ChooseSymbolListFile()_Exception Error=" & ex.Message)
+            Return Nothing
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Starts the job on a new thread with the name its worker reports under.
+    ''' </summary>
+    Private Function StartWorker(ByVal Job As ThreadStart, ByVal Name As String) As Thread
+        Dim tWorker As New Thread(Job)
+        tWorker.Name = Name
+        tWorker.Start()
+        Return tWorker
+    End Function
+
+#End Region
+
+#Region " PopUp Menus Add/Update "
+
+    ''' <summary>
+    ''' The symbols selected when the pop-up menu opened, in a new list; Nothing when none is.
+    ''' </summary>
+    Private Function SelectedSymbols() As Collection
+        If cSelectedStocks Is Nothing OrElse iSelectedStocksCount = 0 Then Return Nothing
+        Dim cSymbols As New Collection
+        For Each sSymbol As String In cSelectedStocks
+            cSymbols.Add(sSymbol)
+        Next
+        Return cSymbols
+    End Function
+
+    Private Sub bt_PopUpMenu_AddSymbolsData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_PopUpMenu_AddSymbolsData.Click
+        Dim cSymbols As Collection = SelectedSymbols()
+        If cSymbols Is Nothing Then Exit Sub
+
+        If TableName = sBASICTABLE Then
+            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetBTPopUpAddSymbolsDataMessage)
+            iBTTotalPopUpAddSymbolsData = cSymbols.Count
+        Else
+            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetATPopUpAddSymbolsDataMessage)
+            iATTotalPopUpAddSymbolsData = cSymbols.Count
+        End If
+        oAddUpdateSymbolsData.StockList = cSymbols
+        bt_PopUpMenu.Items(3).Text = "Adding Symbol(s) && Data..."
+        If TableName = sBASICTABLE Then
+            tBTPopUpAddSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tBTPopUpAddSymbolsDataName)
+        Else
+            tATPopUpAddSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tATPopUpAddSymbolsDataName)
+        End If
+    End Sub
+
+    Private Sub bt_PopUpMenu_UpdateSymbolsData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_PopUpMenu_UpdateSymbolsData.Click
+        Dim cSymbols As Collection = SelectedSymbols()
+        If cSymbols Is Nothing Then Exit Sub
+
+        If TableName = sBASICTABLE Then
+            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetBTPopUpUpdateSymbolsDataMessage)
+            iBTTotalPopUpUpdateSymbols = cSymbols.Count
+        Else
+            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetATPopUpUpdateSymbolsDataMessage)
+            iATTotalPopUpUpdateSymbols = cSymbols.Count
+        End If
+        oAddUpdateSymbolsData.StockList = cSymbols
+        bt_PopUpMenu.Items(4).Text = "Updating Selection..."
+        If TableName = sBASICTABLE Then
+            tBTPopUpUpdateSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tBTPopUpUpdateSymbolsDataName)
+        Else
+            tATPopUpUpdateSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tATPopUpUpdateSymbolsDataName)
+        End If
+    End Sub
+
+    Private Sub at_PopUpMenu_AddSymbolsData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles at_PopUpMenu_AddSymbolsData.Click
+        Dim cSymbols As Collection = SelectedSymbols()
+        If cSymbols Is Nothing Then Exit Sub
+
+        If TableName = sADVANCETABLE Then
+            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetToolATPopUpAddSymbolsDataMessage)
+            iToolATTotalPopUpAddSymbolsData = cSymbols.Count
+        Else
+            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetToolBTPopUpAddSymbolsDataMessage)
+            iToolBTTotalPopUpAddSymbolsData = cSymbols.Count
+        End If
+        oAddUpdateSymbolsData.StockList = cSymbols
+        at_PopUpMenu.Items(3).Text = "Adding Symbol(s) && Data..."
+        If TableName = sADVANCETABLE Then
+            tToolATPopUpAddSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tToolATPopUpAddSymbolsDataName)
+        Else
+            tToolBTPopUpAddSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tToolBTPopUpAddSymbolsDataName)
+        End If
+    End Sub
+
+    Private Sub at_PopUpMenu_Update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles at_PopUpMenu_Update.Click
+        Dim cSymbols As Collection = SelectedSymbols()
+        If cSymbols Is Nothing Then Exit Sub
+
+        If TableName = sADVANCETABLE Then
+            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetToolATPopUpUpdateSymbolsDataMessage)
+            iToolATTotalPopUpUpdateSymbols = cSymbols.Count
+        Else
+            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetToolBTPopUpUpdateSymbolsDataMessage)
+            iToolBTTotalPopUpUpdateSymbols = cSymbols.Count
+        End If
+        oAddUpdateSymbolsData.StockList = cSymbols
+        at_PopUpMenu.Items(4).Text = "Updating Selection..."
+        If TableName = sADVANCETABLE Then
+            tToolATPopUpUpdateSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tToolATPopUpUpdateSymbolsDataName)
+        Else
+            tToolBTPopUpUpdateSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tToolBTPopUpUpdateSymbolsDataName)
+        End If
+    End Sub
+
+#End Region
+
+End Class
