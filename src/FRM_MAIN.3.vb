@@ -457,13 +457,8 @@ Partial Public Class FRM_MAIN
     ''' reported to GetBTAutoUpdateSymbolsDataMessage, which puts the caption back on the last one.
     ''' </summary>
     Public Sub AutoUpdateBasicStockTable()
-        oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, sBASICTABLE, AddressOf GetBTAutoUpdateSymbolsDataMessage)
-        oAddUpdateSymbolsData.StockList = GetTableSymbols(sBASICTABLE)
-        iBTAutoUpdateSymbols = oAddUpdateSymbolsData.StockList.Count
-        tBTAutoUpdateSymbolsData = New Thread(AddressOf oAddUpdateSymbolsData.GetData)
-        tBTAutoUpdateSymbolsData.Name = tBTAutoUpdateSymbolsDataName
         btn_UpdateBasicDBTable.Text = "Cancel Update"
-        tBTAutoUpdateSymbolsData.Start()
+        tBTAutoUpdateSymbolsData = StartDataJob(sBASICTABLE, GetTableSymbols(sBASICTABLE), AddressOf GetBTAutoUpdateSymbolsDataMessage, iBTAutoUpdateSymbols, tBTAutoUpdateSymbolsDataName)
     End Sub
 
     ''' <summary>
@@ -471,13 +466,8 @@ Partial Public Class FRM_MAIN
     ''' GetATAutoUpdateSymbolsDataMessage.
     ''' </summary>
     Public Sub AutoUpdateAdvanceStockTable()
-        oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, sADVANCETABLE, AddressOf GetATAutoUpdateSymbolsDataMessage)
-        oAddUpdateSymbolsData.StockList = GetTableSymbols(sADVANCETABLE)
-        iATAutoUpdateSymbols = oAddUpdateSymbolsData.StockList.Count
-        tATAutoUpdateSymbolsData = New Thread(AddressOf oAddUpdateSymbolsData.GetData)
-        tATAutoUpdateSymbolsData.Name = tATAutoUpdateSymbolsDataName
         btn_UpdateAdvanceDBTable.Text = "Cancel Update"
-        tATAutoUpdateSymbolsData.Start()
+        tATAutoUpdateSymbolsData = StartDataJob(sADVANCETABLE, GetTableSymbols(sADVANCETABLE), AddressOf GetATAutoUpdateSymbolsDataMessage, iATAutoUpdateSymbols, tATAutoUpdateSymbolsDataName)
     End Sub
 
     ''' <summary>

@@ -32,22 +32,16 @@ Partial Public Class FRM_MAIN
         Dim cSymbols As Collection = ChooseSymbolListFile(lbl_BTAddSymbolsDataSource)
         If cSymbols Is Nothing Then Exit Sub
 
-        oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, sBASICTABLE, AddressOf GetBTAddSymbolsDataMessage)
-        oAddUpdateSymbolsData.StockList = cSymbols
-        iBTTotalAddSymbolsData = cSymbols.Count
         btn_BTAddSymbolsData.Text = "Adding Symbols && Data..."
-        tBTAddSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tBTAddSymbolsDataName)
+        tBTAddSymbolsData = StartDataJob(sBASICTABLE, cSymbols, AddressOf GetBTAddSymbolsDataMessage, iBTTotalAddSymbolsData, tBTAddSymbolsDataName)
     End Sub
 
     Private Sub btn_ATAddSymbolsData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ATAddSymbolsData.Click
         Dim cSymbols As Collection = ChooseSymbolListFile(lbl_ATAddSymbolsDataSource)
         If cSymbols Is Nothing Then Exit Sub
 
-        oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, sADVANCETABLE, AddressOf GetATAddSymbolsDataMessage)
-        oAddUpdateSymbolsData.StockList = cSymbols
-        iATTotalAddSymbolsData = cSymbols.Count
         btn_ATAddSymbolsData.Text = "Adding Symbols && Data..."
-        tATAddSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tATAddSymbolsDataName)
+        tATAddSymbolsData = StartDataJob(sADVANCETABLE, cSymbols, AddressOf GetATAddSymbolsDataMessage, iATTotalAddSymbolsData, tATAddSymbolsDataName)
     End Sub
 
     ''' <summary>
@@ -76,6 +70,17 @@ Partial Public Class FRM_MAIN
     End Function
 
     ''' <summary>
+    ''' Fetches and writes the data of the symbols into the table on a new thread named as its
+    ''' report handler expects, after setting the total that handler divides by.
+    ''' </summary>
+    Private Function StartDataJob(ByVal Table As String, ByVal cSymbols As Collection, ByVal Report As ClassAddUpdateSymbolsData.CallClient, ByRef iTotal As Integer, ByVal Name As String) As Thread
+        oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, Table, Report)
+        oAddUpdateSymbolsData.StockList = cSymbols
+        iTotal = cSymbols.Count
+        Return StartWorker(AddressOf oAddUpdateSymbolsData.GetData, Name)
+    End Function
+
+    ''' <summary>
     ''' Starts the job on a new thread with the name its worker reports under.
     ''' </summary>
     Private Function StartWorker(ByVal Job As ThreadStart, ByVal Name As String) As Thread
@@ -90,34 +95,22 @@ Partial Public Class FRM_MAIN
 #Region " PopUp Menus Add/Update "
 
     ''' <summary>
-    ''' The symbols selected when the pop-up menu opened, in a new list; Nothing when none is.
+    ''' The symbols selected when the pop-up menu opened; Nothing when none is.
     ''' </summary>
     Private Function SelectedSymbols() As Collection
-        If cSelectedStocks Is Nothing OrElse iSelectedStocksCount = 0 Then Return Nothing
-        Dim cSymbols As New Collection
-        For Each sSymbol As String In cSelectedStocks
-            cSymbols.Add(sSymbol)
-        Next
-        Return cSymbols
+        If iSelectedStocksCount = 0 Then Return Nothing
+        Return cSelectedStocks
     End Function
 
     Private Sub bt_PopUpMenu_AddSymbolsData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_PopUpMenu_AddSymbolsData.Click
         Dim cSymbols As Collection = SelectedSymbols()
         If cSymbols Is Nothing Then Exit Sub
 
-        If TableName = sBASICTABLE Then
-            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetBTPopUpAddSymbolsDataMessage)
-            iBTTotalPopUpAddSymbolsData = cSymbols.Count
-        Else
-            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetATPopUpAddSymbolsDataMessage)
-            iATTotalPopUpAddSymbolsData = cSymbols.Count
-        End If
-        oAddUpdateSymbolsData.StockList = cSymbols
         bt_PopUpMenu.Items(3).Text = "Adding Symbol(s) && Data..."
         If TableName = sBASICTABLE Then
-            tBTPopUpAddSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tBTPopUpAddSymbolsDataName)
+            tBTPopUpAddSymbolsData = StartDataJob(TableName, cSymbols, AddressOf GetBTPopUpAddSymbolsDataMessage, iBTTotalPopUpAddSymbolsData, tBTPopUpAddSymbolsDataName)
         Else
-            tATPopUpAddSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tATPopUpAddSymbolsDataName)
+            tATPopUpAddSymbolsData = StartDataJob(TableName, cSymbols, AddressOf GetATPopUpAddSymbolsDataMessage, iATTotalPopUpAddSymbolsData, tATPopUpAddSymbolsDataName)
         End If
     End Sub
 
@@ -125,19 +118,11 @@ Partial Public Class FRM_MAIN
         Dim cSymbols As Collection = SelectedSymbols()
         If cSymbols Is Nothing Then Exit Sub
 
-        If TableName = sBASICTABLE Then
-            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetBTPopUpUpdateSymbolsDataMessage)
-            iBTTotalPopUpUpdateSymbols = cSymbols.Count
-        Else
-            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetATPopUpUpdateSymbolsDataMessage)
-            iATTotalPopUpUpdateSymbols = cSymbols.Count
-        End If
-        oAddUpdateSymbolsData.StockList = cSymbols
         bt_PopUpMenu.Items(4).Text = "Updating Selection..."
         If TableName = sBASICTABLE Then
-            tBTPopUpUpdateSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tBTPopUpUpdateSymbolsDataName)
+            tBTPopUpUpdateSymbolsData = StartDataJob(TableName, cSymbols, AddressOf GetBTPopUpUpdateSymbolsDataMessage, iBTTotalPopUpUpdateSymbols, tBTPopUpUpdateSymbolsDataName)
         Else
-            tATPopUpUpdateSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tATPopUpUpdateSymbolsDataName)
+            tATPopUpUpdateSymbolsData = StartDataJob(TableName, cSymbols, AddressOf GetATPopUpUpdateSymbolsDataMessage, iATTotalPopUpUpdateSymbols, tATPopUpUpdateSymbolsDataName)
         End If
     End Sub
 
@@ -145,19 +130,11 @@ Partial Public Class FRM_MAIN
         Dim cSymbols As Collection = SelectedSymbols()
         If cSymbols Is Nothing Then Exit Sub
 
-        If TableName = sADVANCETABLE Then
-            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetToolATPopUpAddSymbolsDataMessage)
-            iToolATTotalPopUpAddSymbolsData = cSymbols.Count
-        Else
-            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetToolBTPopUpAddSymbolsDataMessage)
-            iToolBTTotalPopUpAddSymbolsData = cSymbols.Count
-        End If
-        oAddUpdateSymbolsData.StockList = cSymbols
         at_PopUpMenu.Items(3).Text = "Adding Symbol(s) && Data..."
         If TableName = sADVANCETABLE Then
-            tToolATPopUpAddSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tToolATPopUpAddSymbolsDataName)
+            tToolATPopUpAddSymbolsData = StartDataJob(TableName, cSymbols, AddressOf GetToolATPopUpAddSymbolsDataMessage, iToolATTotalPopUpAddSymbolsData, tToolATPopUpAddSymbolsDataName)
         Else
-            tToolBTPopUpAddSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tToolBTPopUpAddSymbolsDataName)
+            tToolBTPopUpAddSymbolsData = StartDataJob(TableName, cSymbols, AddressOf GetToolBTPopUpAddSymbolsDataMessage, iToolBTTotalPopUpAddSymbolsData, tToolBTPopUpAddSymbolsDataName)
         End If
     End Sub
 
@@ -165,19 +142,11 @@ Partial Public Class FRM_MAIN
         Dim cSymbols As Collection = SelectedSymbols()
         If cSymbols Is Nothing Then Exit Sub
 
-        If TableName = sADVANCETABLE Then
-            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetToolATPopUpUpdateSymbolsDataMessage)
-            iToolATTotalPopUpUpdateSymbols = cSymbols.Count
-        Else
-            oAddUpdateSymbolsData = New ClassAddUpdateSymbolsData(Me, TableName, AddressOf GetToolBTPopUpUpdateSymbolsDataMessage)
-            iToolBTTotalPopUpUpdateSymbols = cSymbols.Count
-        End If
-        oAddUpdateSymbolsData.StockList = cSymbols
         at_PopUpMenu.Items(4).Text = "Updating Selection..."
         If TableName = sADVANCETABLE Then
-            tToolATPopUpUpdateSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tToolATPopUpUpdateSymbolsDataName)
+            tToolATPopUpUpdateSymbolsData = StartDataJob(TableName, cSymbols, AddressOf GetToolATPopUpUpdateSymbolsDataMessage, iToolATTotalPopUpUpdateSymbols, tToolATPopUpUpdateSymbolsDataName)
         Else
-            tToolBTPopUpUpdateSymbolsData = StartWorker(AddressOf oAddUpdateSymbolsData.GetData, tToolBTPopUpUpdateSymbolsDataName)
+            tToolBTPopUpUpdateSymbolsData = StartDataJob(TableName, cSymbols, AddressOf GetToolBTPopUpUpdateSymbolsDataMessage, iToolBTTotalPopUpUpdateSymbols, tToolBTPopUpUpdateSymbolsDataName)
         End If
     End Sub
 
