@@ -11,5 +11,7 @@ if [ -z "${DISPLAY:-}" ]; then
     export DISPLAY=:99
 fi
 bash scripts/webserver.sh
-export MONO_IOMAP=all FIREBIRD="$PWD/.firebird" http_proxy=http://127.0.0.1:8931
+# Cooperative suspend: Mono's suspend signals otherwise leave EINTR in errno inside the embedded
+# Firebird 3.0.11 engine, whose shared-file open then loops on it (a detach hangs the program).
+export MONO_IOMAP=all MONO_THREADS_SUSPEND=coop FIREBIRD="$PWD/.firebird" http_proxy=http://127.0.0.1:8931
 timeout 2400 dotnet test tests/StocksLanriDor.Tests --no-build --logger "console;verbosity=normal"

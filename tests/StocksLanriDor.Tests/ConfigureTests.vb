@@ -18,6 +18,33 @@ Public Class ConfigureTests
         Assert.Equal(SQLConnectionString_Embedded, OnUi(Function() SQLConnectionString))
     End Sub
 
+    <Fact>
+    Public Sub ServerModeDedicatedWorksThroughTheServerAndSwitchesBack()
+        Dim opened = ServerModeDialog()
+        OnUi(Sub() Stocks_LanriDor.My.MyProject.Forms.FRM_SERVERMODE.RadioButton_ClientServer.Checked = True)
+        Answer(opened.Item2, "OK")
+        Finish(opened.Item1)
+        Try
+            Assert.Equal(SQLConnectionString_ClientServer, OnUi(Function() SQLConnectionString))
+            Assert.Equal("TCPv4", Scalar("SELECT ""MON$REMOTE_PROTOCOL"" FROM ""MON$ATTACHMENTS"" WHERE ""MON$ATTACHMENT_ID"" = CURRENT_CONNECTION"))
+            SeedBasicTable("IBM", "International Business Machines")
+            Click(Main.btn_ShowBasicTableData)
+            Assert.Equal({"IBM"}, ManageMainDataTests.GridColumn(Main.DGV_Advance, "Symbol"))
+
+            opened = ServerModeDialog()
+            Assert.True(OnUi(Function() Stocks_LanriDor.My.MyProject.Forms.FRM_SERVERMODE.RadioButton_ClientServer.Checked))
+            OnUi(Sub() Stocks_LanriDor.My.MyProject.Forms.FRM_SERVERMODE.RadioButton_Embedded.Checked = True)
+            Answer(opened.Item2, "OK")
+            Finish(opened.Item1)
+        Finally
+            OnUi(Sub()
+                     FirebirdSql.Data.FirebirdClient.FbConnection.ClearAllPools()
+                     SQLConnectionString = SQLConnectionString_Embedded
+                 End Sub)
+        End Try
+        Assert.Equal("Embedded", Scalar("SELECT ""SERVERTYPE"" FROM ""SERVERMODETABLE"""))
+    End Sub
+
     ''' <summary>
     ''' Opens Configure > Server Tasks as on its first opening in the program (the dialog loads
     ''' the schedules once, when it is created).

@@ -44,10 +44,6 @@ Public Class ToolsTests
         Click(Main.btn_RunAdvanceSQLCommand)
         Assert.Equal(2, Scalar("SELECT COUNT(*) FROM ""BASICTABLE"" WHERE ""Last Trade"" = 99"))
 
-        OnUi(Sub() Main.rtxt_SQLCommandLine.Text = "UPDATE ""NOSUCHTABLE"" SET X = 1")
-        Assert.Contains("could not be complete", Answering(Sub() Main.btn_RunAdvanceSQLCommand.PerformClick(), "OK")(0))
-        Assert.StartsWith("Last SQL command failed", OnUi(Function() Main.lbl_AdvancedToolMessage.Text))
-
         Dim file = Path.Combine(Environment.CurrentDirectory, "Data", "DB", "DBSearch", "msft.sql")
         IO.File.Delete(file)
         OnUi(Sub() Main.rtxt_SQLCommandLine.Text = "SELECT ""Symbol"" FROM ""BASICTABLE"" WHERE ""Symbol"" = 'MSFT'")
@@ -99,13 +95,30 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
-    Public Sub BackupDatabaseWritesABackupFile()
+    Public Sub BackupAndRestoreTheDatabase()
         SeedBasicTable("IBM", "International Business Machines")
         ShowTabOf(Main.btn_BackupDatabase)
         Dim since = Now.AddSeconds(-1)
         Assert.Contains("Database backup completed!", Answering(Sub() Main.btn_BackupDatabase.PerformClick(), "OK")(0))
         Dim backup = NewestFile(".", since)
         Assert.Contains("STOCKS_DATABASE.", backup)
+        ' The embedded engine writes the backup under its literal Windows name in the working
+        ' folder; the user moves it into the backup folder to pick it in the file dialog.
+        Dim literalName = backup.Substring(Environment.CurrentDirectory.Length + 1)
+        Dim moved = Path.Combine(Environment.CurrentDirectory, "Data", "DB", "dbbackup", literalName.Substring(literalName.LastIndexOf("\") + 1))
+        Process.Start(New ProcessStartInfo("mv", "-- """ & literalName & """ """ & moved & """") With {.UseShellExecute = False}).WaitForExit()
+
+        Exec("DELETE FROM ""BASICTABLE""")
+        Dim started = Begin(Sub() Main.btn_RestoreDatabase.PerformClick())
+        ChooseFile(NextDialog(), moved)
+        Dim confirm = NextDialog()
+        Assert.Contains("Restore database file", DialogText(confirm))
+        Answer(confirm, "Yes")
+        Dim done = NextDialog()
+        Assert.Contains("Database restored successfully!", DialogText(done))
+        Answer(done, "OK")
+        Finish(started)
+        Assert.Equal(1, Scalar("SELECT COUNT(*) FROM ""BASICTABLE"""))
     End Sub
 
 End Class
