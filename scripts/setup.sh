@@ -4,7 +4,7 @@
 # when missing, never wiped), the server's alias for the database path of the connection strings,
 # and embedded mode's own client config in .firebird/ (point FIREBIRD at it). Each folder given as
 # an argument (an output folder of the program) gets the libfbembed.so and C: links the program
-# looks up in its working folder.
+# looks up in its working folder, and lets the server write backups into its Data/db/dbbackup.
 set -euo pipefail
 root=$(cd "$(dirname "$0")/.." && pwd)
 
@@ -52,4 +52,6 @@ for folder in "$@"; do
     ln -sfn "$fbclient" "$folder/libfbembed.so"
     mkdir -p "$folder/C:"
     ln -sfn .. "$folder/C:/Stocks LanriDor"
+    chgrp firebird "$folder/Data/db/dbbackup"
+    chmod g+w "$folder/Data/db/dbbackup"
 done

@@ -211,8 +211,9 @@ Function BackupDatabaseFile()
     Dim ResultMessage As String = Nothing
 
     ' UTC ticks give each backup its own file name, so earlier backups are never overwritten. The
-    ' relative path resolves against the current directory.
-    Dim lsBackupFilePath As String = ".\Data\db\dbbackup\STOCKS_DATABASE." + System.DateTime.UtcNow.Ticks.ToString + ".FBK"
+    ' Firebird engine, not the program, writes the file, so it gets the full path of the working
+    ' folder's Data\db\dbbackup folder in this platform's form.
+    Dim lsBackupFilePath As String = System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "Data", "db", "dbbackup", "STOCKS_DATABASE." + System.DateTime.UtcNow.Ticks.ToString + ".FBK")
     Dim lsbackup As New FbBackup
 
     Try

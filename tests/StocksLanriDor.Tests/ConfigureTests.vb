@@ -30,6 +30,7 @@ Public Class ConfigureTests
             SeedBasicTable("IBM", "International Business Machines")
             Click(Main.btn_ShowBasicTableData)
             Assert.Equal({"IBM"}, ManageMainDataTests.GridColumn(Main.DGV_Advance, "Symbol"))
+            ToolsTests.BackupAndRestore()
 
             opened = ServerModeDialog()
             Assert.True(OnUi(Function() Stocks_LanriDor.My.MyProject.Forms.FRM_SERVERMODE.RadioButton_ClientServer.Checked))
@@ -113,7 +114,7 @@ Public Class ConfigureTests
                      Stocks_LanriDor.My.MyProject.Forms.FRM_DBTASKSDIALOG.CheckBackupTime()
                      Thread.CurrentThread.CurrentCulture = culture
                  End Sub)
-            Assert.Contains("STOCKS_DATABASE.", NewestFile(".", since))
+            Assert.Contains("STOCKS_DATABASE.", NewestFile(Path.Combine("Data", "db", "dbbackup"), since))
         Finally
             Exec("UPDATE ""DBBACKUPSCHEDULE"" SET ""WEEKLY""='N'")
         End Try

@@ -94,23 +94,21 @@ Public Class ToolsTests
         Assert.Equal(2, OnUi(Function() Main.DGV_Advance.SelectedRows.Count))
     End Sub
 
-    <Fact>
-    Public Sub BackupAndRestoreTheDatabase()
+    ''' <summary>
+    ''' Backs up through Tools > Backup Database, empties BASICTABLE, picks the new file of
+    ''' Data/db/dbbackup in Tools > Restore Database's dialog and finds the row restored.
+    ''' </summary>
+    Friend Shared Sub BackupAndRestore()
         SeedBasicTable("IBM", "International Business Machines")
         ShowTabOf(Main.btn_BackupDatabase)
         Dim since = Now.AddSeconds(-1)
         Assert.Contains("Database backup completed!", Answering(Sub() Main.btn_BackupDatabase.PerformClick(), "OK")(0))
-        Dim backup = NewestFile(".", since)
-        Assert.Contains("STOCKS_DATABASE.", backup)
-        ' The embedded engine writes the backup under its literal Windows name in the working
-        ' folder; the user moves it into the backup folder to pick it in the file dialog.
-        Dim literalName = backup.Substring(Environment.CurrentDirectory.Length + 1)
-        Dim moved = Path.Combine(Environment.CurrentDirectory, "Data", "DB", "dbbackup", literalName.Substring(literalName.LastIndexOf("\") + 1))
-        Process.Start(New ProcessStartInfo("mv", "-- """ & literalName & """ """ & moved & """") With {.UseShellExecute = False}).WaitForExit()
+        Dim backup = NewestFile(Path.Combine("Data", "db", "dbbackup"), since)
+        Assert.Matches("STOCKS_DATABASE\.\d+\.FBK$", backup)
 
         Exec("DELETE FROM ""BASICTABLE""")
         Dim started = Begin(Sub() Main.btn_RestoreDatabase.PerformClick())
-        ChooseFile(NextDialog(), moved)
+        ChooseFile(NextDialog(), backup)
         Dim confirm = NextDialog()
         Assert.Contains("Restore database file", DialogText(confirm))
         Answer(confirm, "Yes")
@@ -119,6 +117,11 @@ Public Class ToolsTests
         Answer(done, "OK")
         Finish(started)
         Assert.Equal(1, Scalar("SELECT COUNT(*) FROM ""BASICTABLE"""))
+    End Sub
+
+    <Fact>
+    Public Sub BackupAndRestoreTheDatabase()
+        BackupAndRestore()
     End Sub
 
 End Class
