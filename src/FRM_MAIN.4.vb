@@ -217,7 +217,8 @@ Partial Public Class FRM_MAIN
     ''' <summary>
     ''' Picks the connection string from the default instance of FRM_SERVERMODE. If neither option
     ''' is checked, embedded mode is used. Pools are cleared first so idle connections opened under
-    ''' the other mode are closed.
+    ''' the other mode are closed. The default instance of FRM_DBTASKSDIALOG is created here, so
+    ''' its timer runs the saved schedules from the start.
     ''' </summary>
     Public Sub FRM_MAIN_Load(sender As [Object], e As EventArgs) Handles MyBase.Load
 
@@ -235,6 +236,7 @@ Partial Public Class FRM_MAIN
                 FbConnection.ClearAllPools()
                 SQLConnectionString = SQLConnectionString_Embedded
             End If
+            FRM_DBTASKSDIALOG.Timer1.Enabled = True
 
 
         Catch ex As Exception

@@ -47,11 +47,24 @@ Public Class ConfigureTests
     End Sub
 
     ''' <summary>
-    ''' Opens Configure > Server Tasks as on its first opening in the program (the dialog loads
-    ''' the schedules once, when it is created).
+    ''' The FRM_DBTASKSDIALOG instance that the program made when it started (read without making
+    ''' one), whose timer runs the saved schedules.
     ''' </summary>
-    Private Shared Function ServerTasksDialog(Optional fresh As Boolean = True) As Tuple(Of IAsyncResult, Form)
-        If fresh Then OnUi(Sub() Stocks_LanriDor.My.MyProject.Forms.FRM_DBTASKSDIALOG = Nothing)
+    Public Shared Function Scheduler() As FRM_DBTASKSDIALOG
+        Dim dialog = OnUi(Function() Stocks_LanriDor.My.MyProject.Forms.m_FRM_DBTASKSDIALOG)
+        Assert.NotNull(dialog)
+        Assert.True(OnUi(Function() dialog.Timer1.Enabled))
+        Return dialog
+    End Function
+
+    ''' <summary>
+    ''' One tick of the scheduler's timer, as each interval gives it.
+    ''' </summary>
+    Public Shared Sub Tick(dialog As FRM_DBTASKSDIALOG)
+        OnUi(Sub() GetType(Windows.Forms.Timer).GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dialog.Timer1, {EventArgs.Empty}))
+    End Sub
+
+    Private Shared Function ServerTasksDialog() As Tuple(Of IAsyncResult, Form)
         Dim started = Begin(Sub() Main.MainMenu_Configure_ServerTasks.PerformClick())
         Return Tuple.Create(started, NextDialog())
     End Function
@@ -60,8 +73,10 @@ Public Class ConfigureTests
     Public Sub ServerTasksShowsBothSchedulesChecksTheMinuteAndSaves()
         Exec("UPDATE ""DBBACKUPSCHEDULE"" SET ""WEEKLY""='Y', ""DAYOFWEEK""='Monday', ""HOUR""='03', ""MINUTE""='05', ""AMPM""='AM'")
         Exec("UPDATE ""DBUPDATESCHEDULE"" SET ""WEEKLY""='N', ""DAYOFWEEK""='Friday', ""HOUR""='11', ""MINUTE""='30', ""AMPM""='PM'")
+        ' The dialog's first opening in the run, which loads the schedules.
+        Dim dialog = Scheduler()
         Dim opened = ServerTasksDialog()
-        Dim dialog = OnUi(Function() Stocks_LanriDor.My.MyProject.Forms.FRM_DBTASKSDIALOG)
+        Assert.Same(dialog, opened.Item2)
         Assert.Equal({"Monday", "03", "05", "AM"}, OnUi(Function() {dialog.currentsbkchedule_dayofweek.Text, dialog.currentbkschedule_hour.Text, dialog.currentbkschedule_minute.Text, dialog.currentbkschedule_AMPM.Text}))
         Assert.True(OnUi(Function() dialog.currentbkschedule_weekly.Checked And dialog.setsbkchedule_weekly.Checked))
         Assert.Equal({"Friday", "11", "30", "PM"}, OnUi(Function() {dialog.setsupdatechedule_dayofweek.Text, dialog.setsupdatechedule_hour.Text, dialog.setsupdatechedule_minute.Text, dialog.setsupdatechedule_AMPM.Text}))
@@ -85,35 +100,32 @@ Public Class ConfigureTests
         Assert.Equal("07", Scalar("SELECT ""MINUTE"" FROM ""DBBACKUPSCHEDULE"""))
         Assert.Equal("Y45", Scalar("SELECT ""WEEKLY"" || ""MINUTE"" FROM ""DBUPDATESCHEDULE"""))
 
-        opened = ServerTasksDialog(fresh:=False)
+        opened = ServerTasksDialog()
         OnUi(Sub() dialog.setsbkchedule_minute.Text = "59")
         Answer(opened.Item2, "Cancel")
         Finish(opened.Item1)
         Assert.Equal("07", Scalar("SELECT ""MINUTE"" FROM ""DBBACKUPSCHEDULE"""))
+        Assert.Same(dialog, Scheduler())
+        Exec("UPDATE ""DBBACKUPSCHEDULE"" SET ""WEEKLY""='N'")
+        Exec("UPDATE ""DBUPDATESCHEDULE"" SET ""WEEKLY""='N'")
     End Sub
 
     ''' <summary>
-    ''' Saves the schedule of the table for this minute of a US clock.
+    ''' Saves the schedule of the table for this minute of a US clock, outside its last seconds.
     ''' </summary>
     Public Shared Sub ScheduleNow(table As String)
+        If Date.Now.Second >= 58 Then Thread.Sleep(3000)
         Dim clock = Date.Now.ToString("dddd|hh|mm|tt", CultureInfo.GetCultureInfo("en-US")).Split("|"c)
         Exec("UPDATE """ & table & """ SET ""WEEKLY""='Y', ""DAYOFWEEK""=@p0, ""HOUR""=@p1, ""MINUTE""=@p2, ""AMPM""=@p3", clock(0), clock(1), clock(2), clock(3))
     End Sub
 
     <Fact>
-    Public Sub CheckBackupTimeBacksUpAtTheSavedTime()
-        ' The dialog's timer runs the check; the clock reads AM/PM as on a US system (the culture
-        ' is set inside the call, since Invoke brings the calling thread's culture along).
-        OnUi(Sub() Stocks_LanriDor.My.MyProject.Forms.FRM_DBTASKSDIALOG = Nothing)
+    Public Sub ATickAtTheSavedBackupTimeBacksUp()
+        Dim dialog = Scheduler()
         ScheduleNow("DBBACKUPSCHEDULE")
         Try
             Dim since = Now.AddSeconds(-1)
-            OnUi(Sub()
-                     Dim culture = Thread.CurrentThread.CurrentCulture
-                     Thread.CurrentThread.CurrentCulture = CultureInfo.GetCultureInfo("en-US")
-                     Stocks_LanriDor.My.MyProject.Forms.FRM_DBTASKSDIALOG.CheckBackupTime()
-                     Thread.CurrentThread.CurrentCulture = culture
-                 End Sub)
+            Tick(dialog)
             Assert.Contains("STOCKS_DATABASE.", NewestFile(Path.Combine("Data", "db", "dbbackup"), since))
         Finally
             Exec("UPDATE ""DBBACKUPSCHEDULE"" SET ""WEEKLY""='N'")

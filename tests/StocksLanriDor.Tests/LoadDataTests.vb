@@ -1,5 +1,3 @@
-Imports System.Globalization
-
 ''' <summary>
 ''' Load Data tab, the table updates and the grids' Add/Update pop-up items, against the stub
 ''' finance site.
@@ -129,16 +127,10 @@ Public Class LoadDataTests
         SeedBasicTable("MSFT", "")
         Exec("DELETE FROM ""ADVANCETABLE""")
         Exec("INSERT INTO ""ADVANCETABLE"" (""Symbol"") VALUES ('IBM')")
-        OnUi(Sub() Stocks_LanriDor.My.MyProject.Forms.FRM_DBTASKSDIALOG = Nothing)
+        Dim scheduler = ConfigureTests.Scheduler()
         ConfigureTests.ScheduleNow("DBUPDATESCHEDULE")
         Try
-            OnUi(Sub()
-                     Dim culture = Thread.CurrentThread.CurrentCulture
-                     Thread.CurrentThread.CurrentCulture = CultureInfo.GetCultureInfo("en-US")
-                     Stocks_LanriDor.My.MyProject.Forms.FRM_DBTASKSDIALOG.CheckBasicStockTableUpdateTime()
-                     Stocks_LanriDor.My.MyProject.Forms.FRM_DBTASKSDIALOG.CheckAdvanceStockTableUpdateTime()
-                     Thread.CurrentThread.CurrentCulture = culture
-                 End Sub)
+            ConfigureTests.Tick(scheduler)
             WaitUntil(Function() OnUi(Function() Main.btn_UpdateBasicDBTable.Text = "Update" And Main.btn_UpdateAdvanceDBTable.Text = "Update"))
         Finally
             Exec("UPDATE ""DBUPDATESCHEDULE"" SET ""WEEKLY""='N'")
