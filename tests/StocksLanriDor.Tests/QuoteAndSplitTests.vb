@@ -39,7 +39,10 @@ Public Class QuoteAndSplitTests
                  Main.cb_Year.Text = "26"
              End Sub)
         Click(Main.btn_GetSplitData)
-        WaitUntil(Function() OnUi(Function() Main.cb_Month.Enabled And Main.btn_GetSplitData.Text = "Get Split Data"))
+        ' The month list and caption come back on each cell that is no split, before the worker
+        ' has written the later rows; the job ends with its thread.
+        Dim worker = CType(GetType(FRM_MAIN).GetField("tSTAddSymbols", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Main), Thread)
+        Assert.True(worker.Join(TimeSpan.FromSeconds(60)))
     End Sub
 
     <Fact>
