@@ -23,6 +23,7 @@ Public Class FRM_ABOUTDIALOG
         'btn_OK
         '
         Me.btn_OK.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btn_OK.ForeColor = System.Drawing.Color.White
         Me.btn_OK.Location = New System.Drawing.Point(233, 80)
         Me.btn_OK.Name = "btn_OK"
         Me.btn_OK.Size = New System.Drawing.Size(75, 23)

@@ -11,6 +11,18 @@ Namespace EnhancedGlassButton
         Public Property AnimateGlow As Boolean
         Public Property CornerRadius As Integer
 
+        ' White text by default, as a glass button shows on the program's black forms.
+        Public Sub New()
+            ForeColor = Color.White
+        End Sub
+
+        ' Mono's Button drops a caption that its padded text box can't hold, as on these 20-pixel
+        ' high buttons, so the stand-in draws the caption over the face itself.
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+        End Sub
+
     End Class
 
 End Namespace
