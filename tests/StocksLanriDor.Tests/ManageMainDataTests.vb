@@ -131,6 +131,12 @@ Public Class ManageMainDataTests
         TypeAndAnswer(NextDialog(), "msf", "OK")
         Finish(started)
         Assert.Equal({"MSFT"}, GridColumn(Main.DGV_Main, "Symbol"))
+
+        ' A lower-case part of a mixed-case company name.
+        started = Begin(Sub() Main.bt_PopUpMenu_Find.PerformClick())
+        TypeAndAnswer(NextDialog(), "micro", "OK")
+        Finish(started)
+        Assert.Equal({"MSFT"}, GridColumn(Main.DGV_Main, "Symbol"))
     End Sub
 
     <Fact>
