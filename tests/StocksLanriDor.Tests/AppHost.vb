@@ -148,6 +148,15 @@ Public Module AppHost
     End Sub
 
     ''' <summary>
+    ''' Clicks a grid pop-up menu's Find item, types the text into its input box and confirms.
+    ''' </summary>
+    Public Sub FindWith(item As ToolStripMenuItem, text As String)
+        Dim started = Begin(Sub() item.PerformClick())
+        TypeAndAnswer(NextDialog(), text, "OK")
+        Finish(started)
+    End Sub
+
+    ''' <summary>
     ''' The newest file in the folder of the program's output folder, after the given time.
     ''' </summary>
     Public Function NewestFile(folder As String, since As Date) As String

@@ -2,14 +2,17 @@ Imports System.Globalization
 
 Public Class ConfigureTests
 
-    Private Shared Function ServerModeDialog() As Tuple(Of IAsyncResult, Form)
-        Dim started = Begin(Sub() Main.MainMenu_Configure_ServerMode.PerformClick())
+    ''' <summary>
+    ''' Clicks the menu item and gives the click in progress with the dialog it opened.
+    ''' </summary>
+    Private Shared Function MenuDialog(item As ToolStripMenuItem) As Tuple(Of IAsyncResult, Form)
+        Dim started = Begin(Sub() item.PerformClick())
         Return Tuple.Create(started, NextDialog())
     End Function
 
     <Fact>
     Public Sub ServerModeShowsTheStoredModeAndKeepsItOnCancel()
-        Dim opened = ServerModeDialog()
+        Dim opened = MenuDialog(Main.MainMenu_Configure_ServerMode)
         Assert.True(OnUi(Function() Stocks_LanriDor.My.MyProject.Forms.FRM_SERVERMODE.RadioButton_Embedded.Checked))
         Assert.Contains("Embedded", DialogText(opened.Item2))
         OnUi(Sub() Stocks_LanriDor.My.MyProject.Forms.FRM_SERVERMODE.RadioButton_ClientServer.Checked = True)
@@ -20,7 +23,7 @@ Public Class ConfigureTests
 
     <Fact>
     Public Sub ServerModeDedicatedWorksThroughTheServerAndSwitchesBack()
-        Dim opened = ServerModeDialog()
+        Dim opened = MenuDialog(Main.MainMenu_Configure_ServerMode)
         OnUi(Sub() Stocks_LanriDor.My.MyProject.Forms.FRM_SERVERMODE.RadioButton_ClientServer.Checked = True)
         Answer(opened.Item2, "OK")
         Finish(opened.Item1)
@@ -32,7 +35,7 @@ Public Class ConfigureTests
             Assert.Equal({"IBM"}, ManageMainDataTests.GridColumn(Main.DGV_Advance, "Symbol"))
             ToolsTests.BackupAndRestore()
 
-            opened = ServerModeDialog()
+            opened = MenuDialog(Main.MainMenu_Configure_ServerMode)
             Assert.True(OnUi(Function() Stocks_LanriDor.My.MyProject.Forms.FRM_SERVERMODE.RadioButton_ClientServer.Checked))
             OnUi(Sub() Stocks_LanriDor.My.MyProject.Forms.FRM_SERVERMODE.RadioButton_Embedded.Checked = True)
             Answer(opened.Item2, "OK")
@@ -64,18 +67,13 @@ Public Class ConfigureTests
         OnUi(Sub() GetType(Windows.Forms.Timer).GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dialog.Timer1, {EventArgs.Empty}))
     End Sub
 
-    Private Shared Function ServerTasksDialog() As Tuple(Of IAsyncResult, Form)
-        Dim started = Begin(Sub() Main.MainMenu_Configure_ServerTasks.PerformClick())
-        Return Tuple.Create(started, NextDialog())
-    End Function
-
     <Fact>
     Public Sub ServerTasksShowsBothSchedulesChecksTheMinuteAndSaves()
         Exec("UPDATE ""DBBACKUPSCHEDULE"" SET ""WEEKLY""='Y', ""DAYOFWEEK""='Monday', ""HOUR""='03', ""MINUTE""='05', ""AMPM""='AM'")
         Exec("UPDATE ""DBUPDATESCHEDULE"" SET ""WEEKLY""='N', ""DAYOFWEEK""='Friday', ""HOUR""='11', ""MINUTE""='30', ""AMPM""='PM'")
         ' The dialog's first opening in the run, which loads the schedules.
         Dim dialog = Scheduler()
-        Dim opened = ServerTasksDialog()
+        Dim opened = MenuDialog(Main.MainMenu_Configure_ServerTasks)
         Assert.Same(dialog, opened.Item2)
         Assert.Equal({"Monday", "03", "05", "AM"}, OnUi(Function() {dialog.currentsbkchedule_dayofweek.Text, dialog.currentbkschedule_hour.Text, dialog.currentbkschedule_minute.Text, dialog.currentbkschedule_AMPM.Text}))
         Assert.True(OnUi(Function() dialog.currentbkschedule_weekly.Checked And dialog.setsbkchedule_weekly.Checked))
@@ -100,7 +98,7 @@ Public Class ConfigureTests
         Assert.Equal("07", Scalar("SELECT ""MINUTE"" FROM ""DBBACKUPSCHEDULE"""))
         Assert.Equal("Y45", Scalar("SELECT ""WEEKLY"" || ""MINUTE"" FROM ""DBUPDATESCHEDULE"""))
 
-        opened = ServerTasksDialog()
+        opened = MenuDialog(Main.MainMenu_Configure_ServerTasks)
         OnUi(Sub() dialog.setsbkchedule_minute.Text = "59")
         Answer(opened.Item2, "Cancel")
         Finish(opened.Item1)

@@ -127,15 +127,11 @@ Public Class ManageMainDataTests
     <Fact>
     Public Sub PopUpFindShowsTheMatchingRows()
         ShowBasicTable()
-        Dim started = Begin(Sub() Main.bt_PopUpMenu_Find.PerformClick())
-        TypeAndAnswer(NextDialog(), "msf", "OK")
-        Finish(started)
+        FindWith(Main.bt_PopUpMenu_Find, "msf")
         Assert.Equal({"MSFT"}, GridColumn(Main.DGV_Main, "Symbol"))
 
         ' A lower-case part of a mixed-case company name.
-        started = Begin(Sub() Main.bt_PopUpMenu_Find.PerformClick())
-        TypeAndAnswer(NextDialog(), "micro", "OK")
-        Finish(started)
+        FindWith(Main.bt_PopUpMenu_Find, "micro")
         Assert.Equal({"MSFT"}, GridColumn(Main.DGV_Main, "Symbol"))
     End Sub
 

@@ -17,9 +17,7 @@ Public Class SplitDataTests
     <Fact>
     Public Sub PopUpFindSelectAllDeleteExportAndRefresh()
         ShowSplitTable()
-        Dim started = Begin(Sub() Main.SplitTable_PopUpMenu_Find.PerformClick())
-        TypeAndAnswer(NextDialog(), "bbb", "OK")
-        Finish(started)
+        FindWith(Main.SplitTable_PopUpMenu_Find, "bbb")
         Assert.Equal({"BBB"}, ManageMainDataTests.GridColumn(Main.dgSplit, "Symbol"))
 
         OnUi(Sub() Main.SplitTable_PopUpMenu_RefreshTable.PerformClick())

@@ -69,9 +69,7 @@ Public Class ToolsTests
         RightClick(Main.DGV_Advance)
         OnUi(Sub() Main.at_PopUpMenu.Close())
 
-        Dim started = Begin(Sub() Main.at_PopUpMenu_Find.PerformClick())
-        TypeAndAnswer(NextDialog(), "aap", "OK")
-        Finish(started)
+        FindWith(Main.at_PopUpMenu_Find, "aap")
         Assert.Equal({"AAPL"}, ManageMainDataTests.GridColumn(Main.DGV_Advance, "Symbol"))
 
         OnUi(Sub() Main.at_PopUpMenu_RefreshTable.PerformClick())
