@@ -9,7 +9,6 @@ bash scripts/setup.sh src/bin/Debug/net48
 bash scripts/webserver.sh
 # Cooperative suspend: Mono's suspend signals otherwise leave EINTR in errno inside the embedded
 # Firebird 3.0.11 engine, whose shared-file open then loops on it (a detach hangs the program).
-# The schedule checks read AM/PM from the clock's text, as in the en-US culture it was written for.
-export LANG=en_US.UTF-8 MONO_IOMAP=all MONO_THREADS_SUSPEND=coop FIREBIRD="$PWD/.firebird" http_proxy=http://127.0.0.1:8931
+export MONO_IOMAP=all MONO_THREADS_SUSPEND=coop FIREBIRD="$PWD/.firebird" http_proxy=http://127.0.0.1:8931
 cd src/bin/Debug/net48
 exec mono StocksLanriDor.exe

@@ -133,6 +133,7 @@ Public Class ClassAddSymbols
             F2Data.Close()
             Return 2
         Catch ex As Exception
+            F2Data.Close()
             Logger(ex.Message)
             Return 0
         End Try
@@ -167,6 +168,7 @@ Public Class ClassAddSymbols
             F2Data.Close()
             Return 2
         Catch ex As Exception
+            F2Data.Close()
             Logger(ex.Message)
             Return 0
         End Try

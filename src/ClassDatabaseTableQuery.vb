@@ -32,6 +32,7 @@ Public Class ClassDatabaseTableQuery
             Return dt
 
         Catch ex As Exception
+            If ComSQLCountRead.Connection IsNot Nothing Then ComSQLCountRead.Connection.Close()
             Logger(ex.Message)
             bSuccess = False
             ' On failure the result is Nothing.

@@ -48,6 +48,7 @@ Public Class ClassDeleteTableSelection
             Next
 
         Catch ex As Exception
+            If ComSQLCountRead.Connection IsNot Nothing Then ComSQLCountRead.Connection.Close()
             Logger("DeleteStockData()_Exception Error=" + ex.Message)
         End Try
 

@@ -28,8 +28,8 @@ Partial Public Class ClassGetATSymbolData
         ' written into it below.
         Dim hDoc As mshtml.IHTMLDocument2 = New mshtml.HTMLDocumentClass
         Dim hDocElt As mshtml.IHTMLElement
-        ' The stored symbol is upper-cased, but page matching uses Symbol as passed. The heading
-        ' check is case-sensitive, and the element ids use the lower-cased symbol.
+        ' The stored symbol is upper-cased, and the heading shows it that way; the element ids use
+        ' the lower-cased symbol.
         sValue.StockSymbol = UCase(Symbol)
         sValue.DateTime = Now.ToString
 
@@ -52,7 +52,7 @@ Partial Public Class ClassGetATSymbolData
                 hDocElt = hDoc.all.item(i)
                 Select Case hDocElt.tagName.ToLower
                     Case Is = "h2"
-                        If hDocElt.innerText.ToString.Contains("(" & Symbol & ")") Then
+                        If hDocElt.innerText.ToString.Contains("(" & sValue.StockSymbol & ")") Then
                             bCompany = True
                             strValues = Nothing
 
@@ -60,7 +60,7 @@ Partial Public Class ClassGetATSymbolData
                             If hDocElt.innerText <> "" Then
                                 sValue.CompanyName = Trim(hDocElt.innerText.ToString)
 
-                                If sValue.CompanyName.Contains("(" & Symbol & ")") Then
+                                If sValue.CompanyName.Contains("(" & sValue.StockSymbol & ")") Then
                                     If sValue.CompanyName.Contains("'") Then
                                         ' Apostrophes are removed from the company name. The
                                         ' stored name still contains the "(SYMBOL)" text.
@@ -110,29 +110,29 @@ Partial Public Class ClassGetATSymbolData
                         Case Is = "p"
                             If hDocElt.innerHTML <> "" Then
                                 ' Element ids embed the lower-cased symbol. Val reads only the
-                                ' leading number and stops at the first character it cannot parse.
+                                ' leading number and stops at the first character it cannot parse,
+                                ' so thousands separators are removed first.
                                 If hDocElt.innerHTML.Contains("yfs_l84_" & Symbol.ToLower) Then
                                     If hDocElt.innerText <> "" Then
                                         strValues = Trim(hDocElt.innerText)
-                                        sValue.LastTrade = Val(strValues)
+                                        sValue.LastTrade = Val(strValues.Replace(",", ""))
                                         strValues = Nothing
                                     End If
                                 End If
                                 If hDocElt.innerHTML.Contains("yfs_t53_" & Symbol.ToLower) Then
                                     If hDocElt.innerText <> "" Then
                                         strValues = Trim(hDocElt.innerText)
-                                        ' Only the first "|" part is used, and its second
-                                        ' comma-separated field becomes the trade time. If there
-                                        ' is no comma, strFields(1) raises an index error, which
-                                        ' the outer Catch handles. The nested loops reassign the
-                                        ' same value on every pass.
+                                        ' Only the first "|" part is used, and its last
+                                        ' comma-separated field becomes the trade time: the time
+                                        ' after the date, or the whole part when it holds no date.
+                                        ' The nested loops reassign the same value on every pass.
                                         strPart = strValues.Split(CChar("|"))
 
                                         For itr = 0 To UBound(strPart)
                                             strFields = strPart(0).Split(CChar(","))
 
                                             For itr2 = 0 To UBound(strFields)
-                                                strValues = strFields(1)
+                                                strValues = strFields(UBound(strFields))
                                                 sValue.TradeTime = Trim(strValues).ToString
                                                 strValues = Nothing
                                             Next
@@ -181,15 +181,15 @@ Partial Public Class ClassGetATSymbolData
                                 ' last 10.50, previous 10.00 gives change 0.5 and percent 5.
                                 Dim TempChangeDollar As Double = CDbl(FormatNumber(sValue.LastTrade - _
                                                                                   sValue.PreviousClose, 3))
-                                ' A zero change skips the division. With a zero previous close,
-                                ' this gives 0 instead of 0/0 = NaN.
+                                ' A zero change skips the division, and so does a previous close
+                                ' that is missing (0) or not yet read.
                                 If TempChangeDollar = 0.0 Then
                                     sValue.ChangeDollar = TempChangeDollar
                                     sValue.ChangePercent = TempChangeDollar
                                 End If
                                 If TempChangeDollar <> 0.0 Then
                                     sValue.ChangeDollar = TempChangeDollar
-                                    sValue.ChangePercent = TempChangeDollar / sValue.PreviousClose * 100
+                                    If sValue.PreviousClose <> 0.0 Then sValue.ChangePercent = TempChangeDollar / sValue.PreviousClose * 100
                                     ' FormatNumber rounds to 3 decimals, and CDbl parses the
                                     ' result back in the current culture. For example, 1234.5678
                                     ' becomes "1,234.568" and then 1234.568.
@@ -452,13 +452,13 @@ Partial Public Class ClassGetATSymbolData
                 GetMainTableSymbolCashFlowData(Symbol, False, Index)
 
             Else
-                ' An unavailable symbol is still recorded, with status 0 and "-" in place of the
-                ' date and company name.
-                m_StatusCode = 0
+                ' An unavailable symbol is still recorded, with "-" in place of the date and
+                ' company name. The status is 0 after the write too, which sets it to 1 or 2.
                 m_ErrorMessage = "Symbol or Data Not Available."
                 sValue.DateTime = "-"
                 sValue.CompanyName = "-"
                 RecordAdvanceTableSymbolData(sValue, Symbol)
+                m_StatusCode = 0
             End If
 
 

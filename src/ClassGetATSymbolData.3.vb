@@ -19,8 +19,8 @@ Partial Public Class ClassGetATSymbolData
 
         'create html Doc class
         Dim ihdoc As mshtml.IHTMLDocument2 = New mshtml.HTMLDocumentClass
-        Dim sStatColumn As String = Nothing
-        Dim sCurValue As String = Nothing
+        Dim sStatColumn As String = ""
+        Dim sCurValue As String = ""
         Dim ele As mshtml.IHTMLElement
         Dim nElement As Integer
 
@@ -59,8 +59,8 @@ Partial Public Class ClassGetATSymbolData
             Next
 
 
-            ' bStatus is passed ByVal, so this flag stays local. A caller passing True runs this
-            ' block even when neither row was found.
+            ' bStatus is passed ByVal, so this flag stays local. A row that was not found stays
+            ' empty and gives zeros.
             If bStatus = True Then
                 sStatColumn = sStatColumn.Replace("Net Income", "")
                 sCurValue = sCurValue.Replace("Change In Cash and Cash Equivalents", "")
@@ -79,12 +79,13 @@ Partial Public Class ClassGetATSymbolData
                     sArrNet = sStatColumn.Split(New Char() {":"c})
                     For ll = 0 To UBound(sArrNet)
                         sArrNet(ll) = sArrNet(ll).Replace(":", "")
-                        ' Only non-blank fields are counted, but the quarters below read the
-                        ' fields by their position after the split.
+                        ' Only non-blank fields are counted, and only they are kept for the
+                        ' quarters below.
                         If Trim(sArrNet(ll)).Length > 0 Then
                             nCount = nCount + 1
                         End If
                     Next ll
+                    sArrNet = Array.FindAll(sArrNet, Function(sField) Trim(sField).Length > 0)
 
                     ' With fewer than four values, the values fill the lower quarters and the
                     ' higher quarters are set to zero. When no field is non-blank, the quarter
@@ -136,6 +137,7 @@ Partial Public Class ClassGetATSymbolData
                             nCount = nCount + 1
                         End If
                     Next ll
+                    sArrCash = Array.FindAll(sArrCash, Function(sField) Trim(sField).Length > 0)
 
                     If nCount >= 4 Then
                         sValue.NetCashFlowQ4 = Val(sArrCash(0))
@@ -186,9 +188,9 @@ Partial Public Class ClassGetATSymbolData
 
         Catch ex As Exception
             Dim sError As String = ex.Message
-            ' Zero marks an error for the caller. The exception message goes only to Logger.
+            ' Zero marks an error for the caller.
             m_StatusCode = 0 'ERROR
-            m_ErrorMessage = sStatColumn
+            m_ErrorMessage = sError
             Logger(sError)
         End Try
 

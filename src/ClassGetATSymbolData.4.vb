@@ -1103,12 +1103,9 @@ Partial Public Class ClassGetATSymbolData
                                     sValue.LastSplitFactor = "-"
                                     strLine = Nothing
                                 Else
-                                    ' For a value "2:1", the row splits into the label, " 2" and
-                                    ' "1". The last pass gives " 2" + ":" + "1" = " 2:1". The
-                                    ' leading space stays because only the last piece is trimmed.
-                                    ' A value with no colon of its own gives strData(1) twice, for
-                                    ' example " 3" becomes " 3:3".
-                                    sValue.LastSplitFactor = strData(1) + ":" + Trim(strData(Index))
+                                    ' The pieces after the label are joined again and trimmed, so
+                                    ' " 2:1" gives "2:1" and " 3" gives "3".
+                                    sValue.LastSplitFactor = Trim(String.Join(":", strData, 1, UBound(strData)))
                                     strLine = Nothing
                                 End If
                             Next

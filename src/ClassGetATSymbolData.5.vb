@@ -225,7 +225,7 @@ Partial Public Class ClassGetATSymbolData
         Dim SQLConnection As New FbConnection(SQLConnectionString)
         Try
             Dim SqlCommand0 As New FbCommand("SELECT COUNT(*) FROM ""ADVANCETABLE"" WHERE ""Symbol"" = @Symbol", SQLConnection)
-            SqlCommand0.Parameters.AddWithValue("@Symbol", Symbol)
+            SqlCommand0.Parameters.AddWithValue("@Symbol", sValue.StockSymbol)
             SQLConnection.Open()
             c = SqlCommand0.ExecuteScalar()
 
@@ -238,7 +238,7 @@ Partial Public Class ClassGetATSymbolData
 
             If c >= 1 Then
                 SqlCommand1.CommandText = "UPDATE ""ADVANCETABLE"" SET " & String.Join(",", Columns.Select(Function(Column, i) Column & "=@P" & (i + 1))) & " WHERE ""Symbol""=@Symbol"
-                SqlCommand1.Parameters.AddWithValue("@Symbol", Symbol)
+                SqlCommand1.Parameters.AddWithValue("@Symbol", sValue.StockSymbol)
                 SqlCommand1.ExecuteNonQuery()
                 m_StatusCode = 1
             Else
@@ -248,6 +248,7 @@ Partial Public Class ClassGetATSymbolData
             End If
             SQLConnection.Close()
         Catch ex As Exception
+            SQLConnection.Close()
             m_ErrorMessage = ex.Message
             m_StatusCode = 0
             Call Logger(ex.Message & ", StatusCode=" & m_StatusCode)

@@ -155,8 +155,8 @@ Public Class ClassGetBTSymbolData
 
         Dim doc As mshtml.IHTMLDocument2 = New mshtml.HTMLDocument
 
-        ' The upper-cased symbol is the key that the update's WHERE and the insert use. The
-        ' existence count in RecordQuickTableSymbolData uses the Symbol argument as passed.
+        ' The upper-cased symbol is the key that RecordQuickTableSymbolData counts, updates and
+        ' inserts by, and the page heading shows the symbol that way.
         sValue.StockSymbol = UCase(Symbol)
         ' Now.ToString gives the local time in the current culture's format, and the table
         ' receives that text.
@@ -183,15 +183,15 @@ Public Class ClassGetBTSymbolData
                 Dim dormBreakHTML As mshtml.IHTMLElement = CType(doc.all.item(i), mshtml.IHTMLElement)
                 Select Case dormBreakHTML.tagName.ToLower()
                     Case "h2"
-                        ' The test uses Symbol as passed, and Contains compares case-sensitively.
-                        If dormBreakHTML.innerText.ToString().Contains("(" & Symbol & ")") Then
+                        ' Contains compares case-sensitively, so the upper-cased symbol is used.
+                        If dormBreakHTML.innerText.ToString().Contains("(" & sValue.StockSymbol & ")") Then
                             bSymbolInh2 = True
                             strVal = Nothing
                             If dormBreakHTML.innerText <> "" Then
                                 ' The stored name is the whole heading text, so it keeps the
                                 ' "(symbol)" part; apostrophes are removed from it.
                                 sValue.CompanyName = Trim(dormBreakHTML.innerText.ToString())
-                                If sValue.CompanyName.Contains("(" & Symbol & ")") Then
+                                If sValue.CompanyName.Contains("(" & sValue.StockSymbol & ")") Then
                                     If sValue.CompanyName.Contains("'") Then
                                         sValue.CompanyName = sValue.CompanyName.Replace("'", "")
                                     End If
@@ -207,8 +207,8 @@ Public Class ClassGetBTSymbolData
                         End If
                     Case "h3"
                         ' This writes a row at once with the placeholder name and stops the first
-                        ' pass. bSymbolInh2 is then False, so the not-found branch below also runs
-                        ' and writes again.
+                        ' pass. bSymbolInh2 is then False, so the not-found branch below runs but
+                        ' leaves this row as it is.
                         If dormBreakHTML.innerText.ToString().Contains("Changed Ticker Symbol") Then
                             bIsChangedSym = True
                             strVal = Nothing
@@ -248,7 +248,8 @@ Public Class ClassGetBTSymbolData
                                 If dormBreakHTML.innerHTML.Contains("yfs_l84_" & Symbol.ToLower()) Then
                                     If Not dormBreakHTML.innerText = "" Then
                                         strVal = Trim(dormBreakHTML.innerText)
-                                        sValue.LastTrade = Val(strVal)
+                                        ' Val stops at a thousands separator, so commas go first.
+                                        sValue.LastTrade = Val(strVal.Replace(",", ""))
                                         strVal = Nothing
                                     End If
                                 End If
@@ -257,16 +258,13 @@ Public Class ClassGetBTSymbolData
                                         strVal = Trim(dormBreakHTML.innerText)
                                         arrString = strVal.Split("|")
                                         ' Every pass of both loops assigns the same piece, so the
-                                        ' result is the trimmed text after the first comma of the
-                                        ' part before the first "|". Example: "A, B, C | D" gives
-                                        ' "B".
+                                        ' result is the trimmed text after the last comma of the
+                                        ' part before the first "|", or that whole part when it has
+                                        ' no comma. Example: "A, B | D" gives "B", "B | D" gives "B".
                                         For k = 0 To CInt(UBound(arrString))
                                             arrString2 = arrString(0).Split(",")
                                             For n As Integer = 0 To CInt(UBound(arrString2))
-                                                ' A time text with no comma makes index 1 out of
-                                                ' range. The outer Catch then logs the error, and no
-                                                ' row is written for this lookup.
-                                                strVal = arrString2(1)
+                                                strVal = arrString2(UBound(arrString2))
                                                 sValue.TradeTime = Trim(strVal).ToString()
                                                 strVal = Nothing
                                             Next n
@@ -317,10 +315,9 @@ Public Class ClassGetBTSymbolData
                                 End If
                                 If Not dblChangeDollar = 0 Then
                                     sValue.ChangeDollar = dblChangeDollar
-                                    ' If PreviousClose is still 0 while the change is nonzero,
-                                    ' this Double division does not throw; it yields an infinite
-                                    ' value.
-                                    sValue.ChangePercent = (dblChangeDollar / sValue.PreviousClose) * 100
+                                    ' A previous close that is missing (0) or not yet read gives no
+                                    ' percent.
+                                    If sValue.PreviousClose <> 0 Then sValue.ChangePercent = (dblChangeDollar / sValue.PreviousClose) * 100
                                     sValue.ChangeDollar = FormatNumber(sValue.ChangeDollar, 3)
                                     sValue.ChangePercent = FormatNumber(sValue.ChangePercent, 3)
                                 End If
@@ -492,13 +489,12 @@ Public Class ClassGetBTSymbolData
                 RecordQuickTableSymbolData(sValue, Symbol)
             Else
                 ' The record call below sets m_StatusCode to 1 or 2 when the write succeeds, so
-                ' after a successful write only m_ErrorMessage shows that the symbol was not
-                ' found.
-                m_StatusCode = 0
+                ' the status is set to 0 after it. A changed symbol keeps the row written above.
                 m_ErrorMessage = "Symbol or Data Not Available."
                 sValue.DateTime = "-"
                 sValue.CompanyName = "-"
-                RecordQuickTableSymbolData(sValue, Symbol)
+                If Not bIsChangedSym Then RecordQuickTableSymbolData(sValue, Symbol)
+                m_StatusCode = 0
             End If
 
         Catch ex As Exception
@@ -527,7 +523,7 @@ Public Class ClassGetBTSymbolData
             ' spaces and characters such as "$", "%", "/" and "'". Quoted Firebird identifiers are
             ' case-sensitive, so the text must match the column names exactly.
             Dim SqlCommand0 As New FbCommand("SELECT COUNT(*) FROM " & Chr(34) & "BASICTABLE" & Chr(34) & " WHERE " & Chr(34) & "Symbol" & Chr(34) & " = @Symbol", SQLConnection)
-            SqlCommand0.Parameters.AddWithValue("@Symbol", Symbol)
+            SqlCommand0.Parameters.AddWithValue("@Symbol", sValue.StockSymbol)
 
             SQLConnection.Open()
 
@@ -557,28 +553,26 @@ Public Class ClassGetBTSymbolData
                           "WHERE " & Chr(34) & "Symbol" & Chr(34) & "=@Symbol"
 
                 Dim SqlCommand1 As New FbCommand(SQLStr, SQLConnection)
-                ' The update binds each numeric field as its ToString() text, which follows the
-                ' current culture; for example, 1234.5 becomes "1234,5" under a culture that uses
-                ' a comma for decimals. The insert binds the Double values themselves.
+                ' The numeric fields are bound as Double values, as in the insert, so no culture's
+                ' decimal comma reaches the database.
                 SqlCommand1.Parameters.AddWithValue("@DateTime", sValue.DateTime.ToString())
                 SqlCommand1.Parameters.AddWithValue("@CompanyName", sValue.CompanyName.ToString())
-                SqlCommand1.Parameters.AddWithValue("@LastTrade", sValue.LastTrade.ToString())
+                SqlCommand1.Parameters.AddWithValue("@LastTrade", sValue.LastTrade)
                 SqlCommand1.Parameters.AddWithValue("@TradeTime", sValue.TradeTime.ToString())
-                SqlCommand1.Parameters.AddWithValue("@ChangeDollar", sValue.ChangeDollar.ToString())
-                SqlCommand1.Parameters.AddWithValue("@ChangePercent", sValue.ChangePercent.ToString())
-                SqlCommand1.Parameters.AddWithValue("@PreviousClose", sValue.PreviousClose.ToString())
-                SqlCommand1.Parameters.AddWithValue("@Open", sValue.Open.ToString())
-                SqlCommand1.Parameters.AddWithValue("@OneYearTargetEst", sValue.OneYearTargetEst.ToString())
-                SqlCommand1.Parameters.AddWithValue("@DaysLow", sValue.DayLow.ToString())
-                SqlCommand1.Parameters.AddWithValue("@DaysHi", sValue.DayHi.ToString())
-                SqlCommand1.Parameters.AddWithValue("@FiftyTwoWkLow", sValue.FiftyTwoWeekLow.ToString())
-                SqlCommand1.Parameters.AddWithValue("@FiftyTwoWkHi", sValue.FiftyTwoWeekHi.ToString())
-                SqlCommand1.Parameters.AddWithValue("@Volume", sValue.Volume.ToString())
-                SqlCommand1.Parameters.AddWithValue("@AvgVolume3M", sValue.AverageVolume3Months.ToString())
-                SqlCommand1.Parameters.AddWithValue("@TrailingPE", sValue.TrailingPE.ToString())
-                SqlCommand1.Parameters.AddWithValue("@DilutedEPS", sValue.DilutedEPS.ToString())
-                ' This key is the upper-cased symbol, while the count above used the Symbol
-                ' argument as passed.
+                SqlCommand1.Parameters.AddWithValue("@ChangeDollar", sValue.ChangeDollar)
+                SqlCommand1.Parameters.AddWithValue("@ChangePercent", sValue.ChangePercent)
+                SqlCommand1.Parameters.AddWithValue("@PreviousClose", sValue.PreviousClose)
+                SqlCommand1.Parameters.AddWithValue("@Open", sValue.Open)
+                SqlCommand1.Parameters.AddWithValue("@OneYearTargetEst", sValue.OneYearTargetEst)
+                SqlCommand1.Parameters.AddWithValue("@DaysLow", sValue.DayLow)
+                SqlCommand1.Parameters.AddWithValue("@DaysHi", sValue.DayHi)
+                SqlCommand1.Parameters.AddWithValue("@FiftyTwoWkLow", sValue.FiftyTwoWeekLow)
+                SqlCommand1.Parameters.AddWithValue("@FiftyTwoWkHi", sValue.FiftyTwoWeekHi)
+                SqlCommand1.Parameters.AddWithValue("@Volume", sValue.Volume)
+                SqlCommand1.Parameters.AddWithValue("@AvgVolume3M", sValue.AverageVolume3Months)
+                SqlCommand1.Parameters.AddWithValue("@TrailingPE", sValue.TrailingPE)
+                SqlCommand1.Parameters.AddWithValue("@DilutedEPS", sValue.DilutedEPS)
+                ' This key is the upper-cased symbol, as in the count above.
                 SqlCommand1.Parameters.AddWithValue("@Symbol", sValue.StockSymbol)
 
                 SqlCommand1.ExecuteNonQuery()
@@ -625,6 +619,7 @@ Public Class ClassGetBTSymbolData
         Catch ex As Exception
             ' Database errors end here and are not rethrown, so the caller's Catch never sees
             ' them. Only m_StatusCode 0 and m_ErrorMessage report the failure.
+            SQLConnection.Close()
             Dim eMsg As String = ex.Message
             m_ErrorMessage = eMsg
             m_StatusCode = 0

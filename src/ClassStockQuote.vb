@@ -199,7 +199,7 @@ Public Class ClassStockQuote
                         If element.innerHTML.Contains("yfs_l84_" & Symbol.ToLower) Then
                             If element.innerText <> "" Then
                                 sLines = Trim(element.innerText)
-                                m_Quote.LastTrade = Val(sLines)
+                                m_Quote.LastTrade = Val(sLines.Replace(",", ""))
                                 sLines = Nothing
                             End If
                         End If
@@ -208,12 +208,12 @@ Public Class ClassStockQuote
                                 sLines = Trim(element.innerText)
                                 sArray = sLines.Split("|")
                                 For Index1 As Integer = 0 To UBound(sArray)
-                                    ' Takes the text after the first comma of the part before the
-                                    ' first "|". For "a, b | c" this gives "b". Text with no comma
-                                    ' throws at the next index.
+                                    ' Takes the text after the last comma of the part before the
+                                    ' first "|". For "a, b | c" this gives "b", and for "b | c"
+                                    ' also "b".
                                     sCheckLines = sArray(0).Split(",")
                                     For Index2 As Integer = 0 To UBound(sCheckLines)
-                                        sLines = sCheckLines(1)
+                                        sLines = sCheckLines(UBound(sCheckLines))
                                         m_Quote.TradeTime = Trim(sLines).ToString
                                         sLines = Nothing
                                     Next

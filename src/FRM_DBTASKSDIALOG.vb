@@ -287,10 +287,9 @@ Public Class FRM_DBTASKSDIALOG
             End If
 
 
-            ' The text comes from the current culture's date format, so it holds "AM" or "PM" only
-            ' where that culture uses those designators. Otherwise it becomes "?", which never
-            ' equals a saved "AM" or "PM", and the backup cannot fire.
-            tempstr9 = DateTime.Now.ToLocalTime
+            ' The designator is formatted in the invariant culture, so it is "AM" or "PM" whatever
+            ' the machine's own time format is.
+            tempstr9 = DateTime.Now.ToLocalTime.ToString("tt", Globalization.CultureInfo.InvariantCulture)
 
             If tempstr9.Contains("AM") Then
                 tempstr9 = "AM"
@@ -416,7 +415,7 @@ Public Class FRM_DBTASKSDIALOG
             End If
 
 
-            tempstr9 = DateTime.Now.ToLocalTime
+            tempstr9 = DateTime.Now.ToLocalTime.ToString("tt", Globalization.CultureInfo.InvariantCulture)
 
             If tempstr9.Contains("AM") Then
                 tempstr9 = "AM"
@@ -539,7 +538,7 @@ Public Class FRM_DBTASKSDIALOG
             End If
 
 
-            tempstr9 = DateTime.Now.ToLocalTime
+            tempstr9 = DateTime.Now.ToLocalTime.ToString("tt", Globalization.CultureInfo.InvariantCulture)
 
             If tempstr9.Contains("AM") Then
                 tempstr9 = "AM"

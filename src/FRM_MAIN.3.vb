@@ -127,7 +127,7 @@ Partial Public Class FRM_MAIN
                 sLogFile = Index.ToString + " of " + iATTotalPopUpUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
-                           "FAILED), " + _
+                           "FAILED, " + _
                            "ERRORMESSAGE = " + Note
                 AddUpdateLogger(sLogFile)
             End If

@@ -129,8 +129,7 @@ Partial Public Class FRM_MAIN
                     FbDapter = New FbDataAdapter(SQLQueryBasicDataTable, conn)
                     dt.Clear()
                     FbDapter.Fill(dt)
-                    ' This is reached only when Fill returns. On an exception the Catch returns
-                    ' Nothing without closing this form or restoring the cursor.
+                    ' On an exception the Catch closes this form and restores the cursor.
                     fbFrm_LoadingStatus.Close()
                     Me.Cursor = Cursors.Default
 
@@ -166,6 +165,8 @@ Partial Public Class FRM_MAIN
             sMessage = dtCurrentDateTime.ToString.ToString & ", " & "LoadStockTable()_Exception Error, " & _
                 "Message=" & ex.Message
             Logger(sMessage)
+            fbFrm_LoadingStatus.Close()
+            Me.Cursor = Cursors.Default
 
             Return Nothing
         End Try
@@ -267,7 +268,7 @@ Partial Public Class FRM_MAIN
         iRowCount = DGV_Main.RowCount
 
         Try
-            If DGV_Main.Columns.Count >= 3 Then
+            If DGV_Main.Columns.Count >= 4 Then
                 If Trim(DGV_Main.Columns(3).HeaderCell.Value.ToString) = "Symbol" Then
                     cb_TableName.Text = sBASICTABLE
                     TableName = sBASICTABLE
@@ -297,7 +298,7 @@ Partial Public Class FRM_MAIN
                 End If
             End If
 
-            If DGV_Main.Columns.Count >= 2 Then
+            If DGV_Main.Columns.Count >= 3 Then
                 If Trim(DGV_Main.Columns(2).HeaderCell.Value.ToString) = "Symbol" Then
                     cb_TableName.Text = sADVANCETABLE
                     TableName = sADVANCETABLE
@@ -346,7 +347,7 @@ Partial Public Class FRM_MAIN
 
         Try
 
-            If DGV_Advance.Columns.Count >= 3 Then
+            If DGV_Advance.Columns.Count >= 4 Then
                 If Trim(DGV_Advance.Columns(3).HeaderCell.Value.ToString) = "Symbol" Then
                     TableName = sBASICTABLE
                     'Get Selected Row From DGV_Advance
@@ -374,7 +375,7 @@ Partial Public Class FRM_MAIN
                 End If
             End If
 
-            If DGV_Advance.Columns.Count >= 2 Then
+            If DGV_Advance.Columns.Count >= 3 Then
                 If Trim(DGV_Advance.Columns(2).HeaderCell.Value.ToString) = "Symbol" Then
                     TableName = sADVANCETABLE
                     'Get Selected Row From DGV_Advance

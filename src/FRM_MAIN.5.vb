@@ -34,6 +34,8 @@ Partial Public Class FRM_MAIN
             End If
         Catch ex As Exception
             Logger("btn_DeleteBasicTableData_Click()_Exception Error=" & ex.Message)
+            If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
+            sResult = MessageBox.Show("The command could not be completed!", "Deletion Failed", MessageBoxButtons.OK)
         End Try
     End Sub
 
@@ -62,6 +64,8 @@ Partial Public Class FRM_MAIN
             End If
         Catch ex As Exception
             Logger("btn_DeleteAdvanceTableData_Click()_Exception Error=" & ex.Message)
+            If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
+            sResult = MessageBox.Show("The command could not be completed!", "Deletion Failed", MessageBoxButtons.OK)
         End Try
     End Sub
 
@@ -87,6 +91,8 @@ Partial Public Class FRM_MAIN
             End If
         Catch ex As Exception
             Logger("btn_DeleteSplitData_Click()_Exception Error=" & ex.Message)
+            If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
+            sResult = MessageBox.Show("The command could not be completed!", "Deletion Failed", MessageBoxButtons.OK)
         End Try
     End Sub
 
@@ -157,6 +163,7 @@ Partial Public Class FRM_MAIN
                     lbl_AdvancedToolMessage.Text = "Last SQL command completed successfully at " & Now.ToString
                 Catch ex As Exception
                     Logger(ex.Message)
+                    If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
                     sResult = MessageBox.Show("The SQL command could not be complete!", "Command Failed", MessageBoxButtons.OK)
                     bbFrmDisplayResult.Close()
                     Cursor = Cursors.Default
@@ -167,8 +174,11 @@ Partial Public Class FRM_MAIN
 
         Catch ex As Exception
             Logger("btn_RunAdvanceSQLCommand_Click()_Exception Error=" & ex.Message)
+            If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
+            sResult = MessageBox.Show("The SQL command could not be complete!", "Command Failed", MessageBoxButtons.OK)
             bbFrmDisplayResult.Close()
             Cursor = Cursors.Default
+            lbl_AdvancedToolMessage.Text = "Last SQL command failed at " & Now.ToString
         End Try
     End Sub
 
@@ -449,6 +459,9 @@ Partial Public Class FRM_MAIN
                     MsgBox("Criteria #1 is incomplete.", MsgBoxStyle.OkOnly, "Incomplete Criteria")
                     Exit Sub
                 End If
+            Else
+                MsgBox("Criteria #1 is incomplete.", MsgBoxStyle.OkOnly, "Incomplete Criteria")
+                Exit Sub
             End If
 
             DGV_Main.Focus()
@@ -490,7 +503,7 @@ Partial Public Class FRM_MAIN
                 rowcount = DGV_Main.RowCount
                 For rowcounter = 0 To rowcount - 1
                     If DGV_Main.Rows(rowcounter).Selected = True Then
-                        selectedstock = DGV_Main.Rows(rowcounter).Cells(0).Value.ToString()
+                        selectedstock = Convert.ToString(DGV_Main.Rows(rowcounter).Cells(0).Value)
                         If selectedstock <> "" Then
                             tShares.Add(Trim(selectedstock))
                             iSelectedStocksCount = iSelectedStocksCount + 1

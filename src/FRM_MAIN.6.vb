@@ -192,12 +192,13 @@ Partial Public Class FRM_MAIN
             temptotalrowbefore = DGV_Main.Columns.Count
 
             'Copy the values in HEADER and VALUE collections - displaying only one row at a time...
+            'The row entered is not selected yet when this event is raised.
             For r = 0 To (DGV_Main.RowCount - 1)
                 If Not (r < 0) Then
-                    If DGV_Main.Rows(r).Selected = True Then
+                    If r = e.RowIndex Then
                         For c = 0 To (temptotalrowbefore - 1)
                             header.Add(DGV_Main.Columns(c).HeaderCell.Value.ToString)
-                            value.Add(DGV_Main.Rows(r).Cells(c).Value.ToString)
+                            value.Add(Convert.ToString(DGV_Main.Rows(r).Cells(c).Value))
                         Next c
                         Exit For
                     End If
@@ -505,7 +506,7 @@ Partial Public Class FRM_MAIN
                 'Determine which stocks were selected and place them in a collection...
                 For rcnt = 0 To (iTotalRowCount - 1)
                     If DGV_Advance.Rows(rcnt).Selected Then
-                        SelectedStockData = DGV_Advance.Rows(rcnt).Cells(0).Value.ToString
+                        SelectedStockData = Convert.ToString(DGV_Advance.Rows(rcnt).Cells(0).Value)
                         If SelectedStockData <> "" Then
                             cSelectedStockList.Add(Trim(SelectedStockData))
                             iSelectedStocksCount = iSelectedStocksCount + 1

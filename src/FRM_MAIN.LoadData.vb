@@ -55,6 +55,7 @@ Partial Public Class FRM_MAIN
         Try
             oFD.InitialDirectory = input_iFileLocation
             oFD.Filter = "All files (*.*)|*.*"
+            oFD.RestoreDirectory = True
             If oFD.ShowDialog() <> DialogResult.OK Then Return Nothing
 
             lblSource.Text = oFD.FileName

@@ -51,6 +51,8 @@ Public Class FRM_SERVERMODE
 
         Dim MyFbCommand As FirebirdSql.Data.FirebirdClient.FbCommand = Nothing
         Dim UpdateString As String = Nothing
+        Dim OldServerMode As String = ServerMode
+        Dim OldSQLConnectionString As String = SQLConnectionString
 
         Try
 
@@ -63,8 +65,8 @@ Public Class FRM_SERVERMODE
 
                 SQLConnectionString = SQLConnectionString_Embedded
 
-                ' ServerMode and SQLConnectionString are assigned before Open, so if Open or the
-                ' update throws they stay switched while the form remains open.
+                ' ServerMode and SQLConnectionString are assigned before Open; if Open or the
+                ' update throws, the Catch puts both back and the form remains open.
                 ServerMode = "Embedded"
 
                 ' Create Connection 
@@ -122,6 +124,9 @@ Public Class FRM_SERVERMODE
             Me.Close()
 
         Catch ex As Exception
+            If MyFbCommand IsNot Nothing Then MyFbCommand.Connection.Close()
+            ServerMode = OldServerMode
+            SQLConnectionString = OldSQLConnectionString
 
             LogString = Now.ToString() & ", " & "btn_ConfigureServerMode_OK_Click()_Exception Error, Message=" & ex.Message
             Call Logger(LogString)
@@ -169,6 +174,7 @@ Public Class FRM_SERVERMODE
             End If
 
         Catch ex As Exception
+            myFbConn.Close()
 
             LogString = Now.ToString() & ", " & "FRM_SERVERMODE_Load()_Exception Error, Message=" & ex.Message
             Call Logger(LogString)

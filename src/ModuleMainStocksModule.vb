@@ -66,7 +66,7 @@ Sub ExportToCSVFile(ByRef dgv As DataGridView)
                 sb.Append(Environment.NewLine)
             Next
 
-            sb.Remove(sb.Length - 1, 1)
+            sb.Remove(sb.Length - Environment.NewLine.Length, Environment.NewLine.Length)
 
             Using outfile As New IO.StreamWriter(sFileName)
                 outfile.Write(sb.ToString())
@@ -126,6 +126,7 @@ Function FindStocks(ByVal SourceFunction As String, ByRef TableName As String) A
         Return lsSearchData
     Catch ex As Exception
         Logger("FindStocks()_Exception Error=" + ex.Message)
+        loadingStatus.Close()
         ' Callers receive Nothing on any failure, not an empty table.
         Return Nothing
     End Try
@@ -140,6 +141,7 @@ Function OpenSQLCommand() As String
     Try
         oFD.InitialDirectory = DBSearchFileLocation
         oFD.Filter = "All files (*.*)|*.*"
+        oFD.RestoreDirectory = True
         If oFD.ShowDialog() = DialogResult.OK Then
             sFile = oFD.FileName
 
@@ -164,6 +166,7 @@ Sub SaveSQLCommand(ByVal SQL As String)
     Try
         oSD.InitialDirectory = DBSearchFileLocation
         oSD.Filter = "All files (*.*)|*.*"
+        oSD.RestoreDirectory = True
         If oSD.ShowDialog() = DialogResult.OK Then
             oSD.AddExtension = True
             oSD.SupportMultiDottedExtensions = True
@@ -241,6 +244,7 @@ Function RestoreDatabaseFile()
     Dim lsBackupFilePath As String
     Dim lsRestore = New FbRestore
     oFD.Filter = "FBK Files (*.FBK*)|*.FBK*"
+    oFD.RestoreDirectory = True
 
     ' Cancelling the file dialog returns False before any prompt is shown or any restore is run.
     If oFD.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -540,6 +544,7 @@ Sub SetDBBackupSchedule(ByRef weekly As String, ByRef dayofweek As String, ByRef
         cmd.ExecuteNonQuery()
         fbconn.Close()
     Catch ex As Exception
+        fbconn.Close()
         Logger("SetDBBackupSchedule()_Exception Error=" + ex.Message)
     End Try
 
@@ -558,6 +563,7 @@ Sub SetDBUpdateSchedule(ByRef weekly As String, ByRef dayofweek As String, ByRef
         cmd.ExecuteNonQuery()
         fbconn.Close()
     Catch ex As Exception
+        fbconn.Close()
         Logger("SetDBUpdateSchedule()_Exception Error=" + ex.Message)
     End Try
 
@@ -581,7 +587,8 @@ Sub UpdateProgressBarLabel(ByVal PB1 As ProgressBar, ByVal sInputString As Strin
     ' 70.
     len = (PB1.Width - gr.MeasureString(strpercent, oFont).Width) \ 2
     gr.DrawString(strpercent, oFont, _
-     New SolidBrush(Color.Red), len, 5)
+     Brushes.Red, len, 5)
+    gr.Dispose()
 End Sub
 
 End Module

@@ -257,9 +257,10 @@ Public Class ClassStockSplits
 
                         End If
 
-                    Else
+                    ElseIf i = SplitDataList.Count - 1 Then
 
-                        CallMainClient(currentcount, totalcount, SplitValues, "FAILED", False)
+                        ' The last cell ends the page; the form puts its caption back on it.
+                        CallMainClient(totalcount, totalcount, SplitValues, "COMPLETED", "None")
 
                     End If
 
@@ -285,12 +286,12 @@ Public Class ClassStockSplits
     ''' </summary>
     Public Sub RecordSplitData(ByVal currentcount As Integer, ByVal totalcount As Integer, ByVal Split As StockSplitsAttributes, _
                                    ByVal Note As String, ByVal Status As Boolean)
+        Dim connection As New FbConnection(SQLConnectionString)
         Try
 
             Dim testcount As Integer = 0
 
             Dim command As New FbCommand
-            Dim connection As New FbConnection(SQLConnectionString)
 
             If (Status = True) Then
 
@@ -349,6 +350,7 @@ Public Class ClassStockSplits
                 CallMainClient(currentcount, totalcount, Split, "FAILED", "No Data available to SQL Database.")
             End If
         Catch ex As Exception
+            connection.Close()
             CallMainClient(currentcount, totalcount, Split, "FAILED", ex.Message)
             Logger(ex.Message)
         End Try

@@ -61,14 +61,15 @@ Module Program
     End Sub
 
     Private Function BuildPage(url As Uri) As String
-        Dim query = Web.HttpUtility.ParseQueryString(url.Query)
+        ' The site takes a symbol in any case and shows it in upper case.
+        Dim symbol = Web.HttpUtility.ParseQueryString(url.Query)("s")?.ToUpperInvariant()
         Select Case url.AbsolutePath
             Case "/q"
-                Return QuotePage(query("s"))
+                Return QuotePage(symbol)
             Case "/q/cf"
-                Return TablePage(query("s"), "cashflow", "Cash Flow", "", "")
+                Return TablePage(symbol, "cashflow", "Cash Flow", "", "")
             Case "/q/ks"
-                Return TablePage(query("s"), "stats", "Key Statistics", "<tr><td>Valuation Measures</td></tr>", ":")
+                Return TablePage(symbol, "stats", "Key Statistics", "<tr><td>Valuation Measures</td></tr>", ":")
         End Select
         Dim calendar = Text.RegularExpressions.Regex.Match(url.AbsolutePath, "^/c/(\d+)/s(\d+)\.html$")
         If calendar.Success Then Return SplitsPage(calendar.Groups(1).Value, calendar.Groups(2).Value)
@@ -92,11 +93,14 @@ Module Program
 
     ''' <summary>
     ''' The quote page: the company heading, the last trade and trade time paragraphs marked by the
-    ''' lower-case symbol, and a table of "Label:" rows.
+    ''' lower-case symbol, and a table of "Label:" rows. A symbol with a "New Symbol" gets the
+    ''' changed-ticker notice instead.
     ''' </summary>
     Private Function QuotePage(symbol As String) As String
         If symbol Is Nothing OrElse Not Symbols.ContainsKey(symbol) Then Return UnknownSymbolPage(symbol)
         Dim figures = Symbols(symbol)("quote")
+        Dim newSymbol = figures.FirstOrDefault(Function(r) r.Key = "New Symbol").Value
+        If newSymbol IsNot Nothing Then Return Html(symbol, "<h3>Changed Ticker Symbol</h3><p>" & symbol & " is now " & WebUtility.HtmlEncode(newSymbol) & ".</p>")
         Dim last = figures.First(Function(r) r.Key = "Last Trade").Value
         Dim time = figures.First(Function(r) r.Key = "Trade Time").Value
         Dim marker = symbol.ToLowerInvariant()

@@ -61,10 +61,19 @@ Public Class ConfigureTests
     End Function
 
     ''' <summary>
-    ''' One tick of the scheduler's timer, as each interval gives it.
+    ''' One tick of the scheduler's timer, as each interval gives it, on a machine whose time format
+    ''' has no AM/PM.
     ''' </summary>
     Public Shared Sub Tick(dialog As FRM_DBTASKSDIALOG)
-        OnUi(Sub() GetType(Windows.Forms.Timer).GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dialog.Timer1, {EventArgs.Empty}))
+        OnUi(Sub()
+                 Dim culture = Thread.CurrentThread.CurrentCulture
+                 Thread.CurrentThread.CurrentCulture = CultureInfo.GetCultureInfo("de-DE")
+                 Try
+                     GetType(Windows.Forms.Timer).GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dialog.Timer1, {EventArgs.Empty})
+                 Finally
+                     Thread.CurrentThread.CurrentCulture = culture
+                 End Try
+             End Sub)
     End Sub
 
     <Fact>

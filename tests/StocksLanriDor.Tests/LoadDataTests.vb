@@ -26,8 +26,12 @@ Public Class LoadDataTests
         Return Scalar("SELECT """ & name & """ FROM """ & table & """ WHERE ""Symbol"" = @p0", symbol)
     End Function
 
-    Private Shared Function MainLog() As String
-        Return File.ReadAllText(Path.Combine(Environment.CurrentDirectory, "Data", "Logs", "_DBMainLog.txt"))
+    ''' <summary>
+    ''' The main log from the given length on.
+    ''' </summary>
+    Private Shared Function MainLog(Optional from As Integer = 0) As String
+        Dim file = Path.Combine(Environment.CurrentDirectory, "Data", "Logs", "_DBMainLog.txt")
+        Return If(IO.File.Exists(file), IO.File.ReadAllText(file).Substring(from), "")
     End Function
 
     <Fact>
@@ -49,6 +53,7 @@ Public Class LoadDataTests
 
     <Fact>
     Public Sub AddSymbolsAndDataWritesEachSymbolsFigures()
+        Dim logged = MainLog().Length
         Exec("DELETE FROM ""BASICTABLE""")
         AddFromList(Main.btn_BTAddSymbolsData, ListFile("IBM", "NOSUCH"))
         Assert.Equal("Processed 2 of 2 (NOSUCH)", OnUi(Function() Main.lbl_BTAddSymbolsDataMessage.Text))
@@ -56,7 +61,7 @@ Public Class LoadDataTests
         Assert.Equal({185.25, 183.1, 182.5, 186.0, 4120300.0}, {"Last Trade", "Previous Close", "Day's Low", "Day's Hi", "Volume"}.Select(Function(c) CDbl(Column("BASICTABLE", c, "IBM"))))
         Assert.Equal("4:00PM EST", Column("BASICTABLE", "Trade Time", "IBM"))
         Assert.Equal("-", Column("BASICTABLE", "Company Name", "NOSUCH"))
-        Assert.Contains("NOSUCH, COMPLETED (NEW), ERRORMESSAGE = Symbol or Data Not Available.", MainLog())
+        Assert.Contains("NOSUCH, FAILED, ERRORMESSAGE = Symbol or Data Not Available.", MainLog(logged))
 
         Exec("DELETE FROM ""ADVANCETABLE""")
         AddFromList(Main.btn_ATAddSymbolsData, ListFile("MSFT", "NOSUCH"))
@@ -68,6 +73,32 @@ Public Class LoadDataTests
         Assert.Equal(-880000.0, CDbl(Column("ADVANCETABLE", "NetCashFlowQ2 (thousands $)", "MSFT")))
         Assert.Equal("2:1", Column("ADVANCETABLE", "Last Split Factor (new:old)", "MSFT"))
         Assert.Equal("-", Column("ADVANCETABLE", "Company Name", "NOSUCH"))
+    End Sub
+
+    ''' <summary>
+    ''' A symbol typed in lower case, priced over 1,000, traded today (a time with no date), with no
+    ''' Net Income row and a negative cash flow in parentheses; and a symbol that has changed.
+    ''' </summary>
+    <Fact>
+    Public Sub AddSymbolsAndDataReadsEveryFormOfThePages()
+        Dim logged = MainLog().Length
+        Exec("DELETE FROM ""BASICTABLE""")
+        AddFromList(Main.btn_BTAddSymbolsData, ListFile("nvr", "SUNW"))
+        AddFromList(Main.btn_BTAddSymbolsData, ListFile("nvr"))
+        Assert.Equal(1, Scalar("SELECT COUNT(*) FROM ""BASICTABLE"" WHERE ""Symbol"" = 'NVR'"))
+        Assert.Equal("NVR, Inc. (NVR)", Column("BASICTABLE", "Company Name", "NVR"))
+        Assert.Equal({7650.0, 51.8}, {"Last Trade", "Change $"}.Select(Function(c) CDbl(Column("BASICTABLE", c, "NVR"))))
+        Assert.Equal("11:45AM EST", Column("BASICTABLE", "Trade Time", "NVR"))
+        Assert.Equal("_Ticker Symbol Changed", Column("BASICTABLE", "Company Name", "SUNW"))
+        Assert.Contains("SUNW, FAILED, ERRORMESSAGE = Symbol or Data Not Available.", MainLog(logged))
+
+        Exec("DELETE FROM ""ADVANCETABLE""")
+        AddFromList(Main.btn_ATAddSymbolsData, ListFile("nvr"))
+        AddFromList(Main.btn_ATAddSymbolsData, ListFile("nvr"))
+        Assert.Equal(1, Scalar("SELECT COUNT(*) FROM ""ADVANCETABLE"" WHERE ""Symbol"" = 'NVR'"))
+        Assert.Equal(7650.0, CDbl(Column("ADVANCETABLE", "Last Trade", "NVR")))
+        Assert.Equal("11:45AM EST", Column("ADVANCETABLE", "Trade Time", "NVR"))
+        Assert.Equal({0.0, 310500.0, -120400.0, 95200.0, 40100.0}, {"Net Income Q4 (thousands $)", "NetCashFlowQ4 (thousands $)", "NetCashFlowQ3 (thousands $)", "NetCashFlowQ2 (thousands $)", "NetCashFlowQ1 (thousands $)"}.Select(Function(c) CDbl(Column("ADVANCETABLE", c, "NVR"))))
     End Sub
 
     <Fact>

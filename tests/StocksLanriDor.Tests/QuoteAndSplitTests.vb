@@ -22,6 +22,12 @@ Public Class QuoteAndSplitTests
     End Sub
 
     <Fact>
+    Public Sub AQuoteOverAThousandTradedTodayIsRead()
+        GetQuote("NVR")
+        Assert.Equal({"NVR, Inc. (NVR)", "7650", "51.8", "11:45AM EST"}, OnUi(Function() {Main.lbl_Stock1.Text, Main.lbl1_LastTrade.Text, Main.lbl1_Change.Text, Main.lbl1_TradeTime.Text}))
+    End Sub
+
+    <Fact>
     Public Sub AnUnknownSymbolLeavesItsPanelUnfilledAndAnEmptyBoxIsRefused()
         GetQuote("NOSUCH")
         Assert.Equal("N/A", OnUi(Function() Main.lbl_Stock1.Text))
@@ -39,10 +45,8 @@ Public Class QuoteAndSplitTests
                  Main.cb_Year.Text = "26"
              End Sub)
         Click(Main.btn_GetSplitData)
-        ' The month list and caption come back on each cell that is no split, before the worker
-        ' has written the later rows; the job ends with its thread.
-        Dim worker = CType(GetType(FRM_MAIN).GetField("tSTAddSymbols", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Main), Thread)
-        Assert.True(worker.Join(TimeSpan.FromSeconds(60)))
+        ' The caption comes back with the page's last cell, after every split on it is written.
+        WaitUntil(Function() OnUi(Function() Main.btn_GetSplitData.Text) = "Get Split Data")
     End Sub
 
     <Fact>
