@@ -453,7 +453,7 @@ Partial Public Class ClassGetATSymbolData
 
             Else
                 ' An unavailable symbol is still recorded, with "-" in place of the date and
-                ' company name. The status is 0 after the write too, which sets it to 1 or 2.
+                ' company name. The write sets the status to 1 or 2, so it is set to 0 after it.
                 m_ErrorMessage = "Symbol or Data Not Available."
                 sValue.DateTime = "-"
                 sValue.CompanyName = "-"
