@@ -106,7 +106,7 @@ Public Class ClassAddSymbols
         Dim Ret As Integer = 0
         Dim xCom As FbCommand
         Dim CntCom As FbCommand
-        Dim F2Data As New FbConnection(SQLConnectionString)
+        Dim SQLConnection As New FbConnection(SQLConnectionString)
         Try
             SetDefaultKeys()
             SetDefaultValues()
@@ -117,23 +117,23 @@ Public Class ClassAddSymbols
             End With
             ' Double quotes make Firebird treat the table and column names as case-sensitive and
             ' allow the slash in "Date/Time".
-            CntCom = New FbCommand("SELECT COUNT(*) FROM ""ADVANCETABLE"" WHERE ""Symbol"" = @Symbol", F2Data)
+            CntCom = New FbCommand("SELECT COUNT(*) FROM ""ADVANCETABLE"" WHERE ""Symbol"" = @Symbol", SQLConnection)
             CntCom.Parameters.AddWithValue("@Symbol", m_Symbol)
-            F2Data.Open()
+            SQLConnection.Open()
             Ret = CntCom.ExecuteScalar
             ' A count of 1 or more means the symbol is present; the insert is skipped.
             If Not Ret < 1 Then
-                F2Data.Close()
+                SQLConnection.Close()
                 Return 1
             End If
-            xCom = New FbCommand("INSERT INTO ""ADVANCETABLE"" (""Date/Time"",""Symbol"")VALUES (@DateTime,@Symbol)", F2Data)
+            xCom = New FbCommand("INSERT INTO ""ADVANCETABLE"" (""Date/Time"",""Symbol"")VALUES (@DateTime,@Symbol)", SQLConnection)
             xCom.Parameters.AddWithValue("@DateTime", sValue.DateTime)
             xCom.Parameters.AddWithValue("@Symbol", sValue.StockSymbol)
             xCom.ExecuteNonQuery()
-            F2Data.Close()
+            SQLConnection.Close()
             Return 2
         Catch ex As Exception
-            F2Data.Close()
+            SQLConnection.Close()
             Logger(ex.Message)
             Return 0
         End Try
@@ -145,7 +145,7 @@ Public Class ClassAddSymbols
         Dim Ret As Integer = 0
         Dim xCom As FbCommand
         Dim CntCom As FbCommand
-        Dim F2Data As New FbConnection(SQLConnectionString)
+        Dim SQLConnection As New FbConnection(SQLConnectionString)
         Try
             SetDefaultKeys()
             SetDefaultValues()
@@ -153,22 +153,22 @@ Public Class ClassAddSymbols
                 .DateTime = Now.ToString
                 .StockSymbol = m_Symbol
             End With
-            CntCom = New FbCommand("SELECT COUNT(*) FROM ""BASICTABLE"" WHERE ""Symbol"" = @Symbol", F2Data)
+            CntCom = New FbCommand("SELECT COUNT(*) FROM ""BASICTABLE"" WHERE ""Symbol"" = @Symbol", SQLConnection)
             CntCom.Parameters.AddWithValue("@Symbol", m_Symbol)
-            F2Data.Open()
+            SQLConnection.Open()
             Ret = CntCom.ExecuteScalar
             If Not Ret < 1 Then
-                F2Data.Close()
+                SQLConnection.Close()
                 Return 1
             End If
-            xCom = New FbCommand("INSERT INTO ""BASICTABLE"" (""Date/Time"",""Symbol"")VALUES (@DateTime,@Symbol)", F2Data)
+            xCom = New FbCommand("INSERT INTO ""BASICTABLE"" (""Date/Time"",""Symbol"")VALUES (@DateTime,@Symbol)", SQLConnection)
             xCom.Parameters.AddWithValue("@DateTime", sValue.DateTime)
             xCom.Parameters.AddWithValue("@Symbol", sValue.StockSymbol)
             xCom.ExecuteNonQuery()
-            F2Data.Close()
+            SQLConnection.Close()
             Return 2
         Catch ex As Exception
-            F2Data.Close()
+            SQLConnection.Close()
             Logger(ex.Message)
             Return 0
         End Try

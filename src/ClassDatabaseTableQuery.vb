@@ -16,23 +16,23 @@ Public Class ClassDatabaseTableQuery
 
     Public Function QueryTable() As DataTable
 
-        Dim ComSQLCountRead = New FbCommand
+        Dim SQLCmd = New FbCommand
         Dim da As FbDataAdapter
 
         Try
-            ComSQLCountRead.Connection = New FbConnection(SQLConnectionString)
-            ComSQLCountRead.Connection.Open()
+            SQLCmd.Connection = New FbConnection(SQLConnectionString)
+            SQLCmd.Connection.Open()
 
             da = New FbDataAdapter(m_SQL, conn)
             dt.Clear()
             da.Fill(dt)
 
-            ComSQLCountRead.Connection.Close()
+            SQLCmd.Connection.Close()
             bSuccess = True
             Return dt
 
         Catch ex As Exception
-            If ComSQLCountRead.Connection IsNot Nothing Then ComSQLCountRead.Connection.Close()
+            If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
             Logger(ex.Message)
             bSuccess = False
             ' On failure the result is Nothing.

@@ -21,8 +21,7 @@ Public Class ClassDeleteTableSelection
     Public Sub DeleteSelectedData(ByVal SourceFunction As String, ByVal TableName As String, ByVal DeleteCollection As Collection)
 
         Dim SQLQueryString As String = Nothing
-        Dim ComSQLCountRead = New FbCommand
-        Dim dtb As New DataTable
+        Dim SQLCmd = New FbCommand
 
 
         ' IDs after a failing delete are not deleted.
@@ -37,18 +36,18 @@ Public Class ClassDeleteTableSelection
                 SQLQueryString = "DELETE FROM " & Chr(34) & TableName & Chr(34) + " WHERE " + "ID=@ID"
 
                 ' Each ID opens and closes its own connection.
-                ComSQLCountRead.Connection = New FbConnection(SQLConnectionString)
-                ComSQLCountRead.Connection.Open()
-                ComSQLCountRead.CommandText = SQLQueryString
-                ComSQLCountRead.Parameters.Clear()
-                ComSQLCountRead.Parameters.AddWithValue("@ID", DeleteCollection(q))
-                ComSQLCountRead.ExecuteNonQuery()
-                ComSQLCountRead.Connection.Close()
+                SQLCmd.Connection = New FbConnection(SQLConnectionString)
+                SQLCmd.Connection.Open()
+                SQLCmd.CommandText = SQLQueryString
+                SQLCmd.Parameters.Clear()
+                SQLCmd.Parameters.AddWithValue("@ID", DeleteCollection(q))
+                SQLCmd.ExecuteNonQuery()
+                SQLCmd.Connection.Close()
 
             Next
 
         Catch ex As Exception
-            If ComSQLCountRead.Connection IsNot Nothing Then ComSQLCountRead.Connection.Close()
+            If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
             Logger("DeleteStockData()_Exception Error=" + ex.Message)
         End Try
 

@@ -18,8 +18,6 @@ Partial Public Class ClassGetATSymbolData
         Dim strPart As String() = Nothing
         Dim itr As Integer = 0
         Dim itr2 As Integer = 0
-        Dim itr3 As Integer = 0
-        Dim itr4 As Integer = 0
         Dim strFields() As String = Nothing
         Dim bValid As Boolean = False
         Dim bCompany As Boolean = False
@@ -36,7 +34,6 @@ Partial Public Class ClassGetATSymbolData
         Try
             Dim BaseAddress As HttpWebRequest = WebRequest.Create("http://finance.yahoo.com/q?s=" & Symbol)
             Dim ResponseRequest As HttpWebResponse = BaseAddress.GetResponse()
-            Dim ResponseHeaders As WebHeaderCollection = ResponseRequest.Headers
             Dim stmdata As Stream = ResponseRequest.GetResponseStream()
             Dim rdr As StreamReader = New StreamReader(stmdata)
             strHTML = rdr.ReadToEnd

@@ -6,16 +6,10 @@ Partial Public Class ClassGetATSymbolData
 
     Private Sub GetMainTableSymbolCashFlowData(ByVal Symbol As String, ByVal bStatus As Boolean, ByVal Index As Integer)
 
-        Dim sArr() As String
-        Dim sArr1() As String
-        Dim s_dataCash As String = Nothing
-        Dim s_dataNet As String = Nothing
         Dim sArrNet() As String = Nothing
         Dim sArrCash() As String = Nothing
         Dim ll As Integer = 0
-        Dim searchTerm As String
         Dim nCount As Integer = 0
-        Dim nCount1 As Integer = 0
 
         'create html Doc class
         Dim ihdoc As mshtml.IHTMLDocument2 = New mshtml.HTMLDocumentClass
@@ -28,7 +22,6 @@ Partial Public Class ClassGetATSymbolData
             'Net Income
             Dim HWR As HttpWebRequest = WebRequest.Create("http://finance.yahoo.com/q/cf?s=" & Symbol)
             Dim HWresp As HttpWebResponse = HWR.GetResponse()
-            Dim Hdrs As WebHeaderCollection = HWresp.Headers
             Dim sr As Stream = HWresp.GetResponseStream()
             Dim readStream As New StreamReader(sr)
             Dim html As String = readStream.ReadToEnd()

@@ -19,7 +19,6 @@ Partial Public Class ClassGetATSymbolData
         ' Declared outside the Try so the parsing pass after End Try can read the same document
         ' that the detection pass searched, without fetching the page again.
         Dim objDOM As New mshtml.HTMLDocumentClass
-        Dim whc As WebHeaderCollection
         Dim request As HttpWebRequest
         Dim response As HttpWebResponse
         Dim responseStream As Stream
@@ -33,7 +32,6 @@ Partial Public Class ClassGetATSymbolData
             ' the Catch below handles.
             request = DirectCast(WebRequest.Create("http://finance.yahoo.com/q/ks?s=" & Symbol), HttpWebRequest)
             response = DirectCast(request.GetResponse(), HttpWebResponse)
-            whc = response.Headers
             responseStream = response.GetResponseStream()
             ' With no encoding given, StreamReader decodes the body as UTF-8 unless a byte-order
             ' mark says otherwise.
@@ -52,7 +50,7 @@ Partial Public Class ClassGetATSymbolData
             For i As Integer = 0 To objDOM.all.length - 1
 
                 Dim mshtmlElement As mshtml.IHTMLElement
-                mshtmlElement = objDOM.all.item(CType(i, Object), Type.Missing)
+                mshtmlElement = objDOM.all.item(i, Type.Missing)
 
                 ' mshtml reports HTML tag names in upper case, so the name is lowered before it is
                 ' compared with "tr".
@@ -108,7 +106,7 @@ Partial Public Class ClassGetATSymbolData
             For i As Integer = 0 To objDOM.all.length - 1
 
                 Dim mshtmlElement As mshtml.IHTMLElement
-                mshtmlElement = objDOM.all.item(CType(i, Object), Type.Missing)
+                mshtmlElement = objDOM.all.item(i, Type.Missing)
 
                 Dim str As String = mshtmlElement.tagName.ToLower()
 

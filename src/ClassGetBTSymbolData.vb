@@ -167,7 +167,6 @@ Public Class ClassGetBTSymbolData
             myHTTPWebRequest = CType(System.Net.WebRequest.Create("http://finance.yahoo.com/q?s=" & Symbol), System.Net.HttpWebRequest)
             ' Assign the response object of 'HttpWebRequest' to a 'HttpWebResponse' variable.
             Dim myHTTPWebResponse As HttpWebResponse = DirectCast(myHTTPWebRequest.GetResponse(), System.Net.HttpWebResponse)
-            Dim myWebHeaderCollection As WebHeaderCollection = myHTTPWebResponse.Headers
 
             Dim newStream As System.IO.Stream = myHTTPWebResponse.GetResponseStream
             Dim str As New StreamReader(newStream)
@@ -179,18 +178,18 @@ Public Class ClassGetBTSymbolData
 
             ' The first pass looks only for the heading that confirms the symbol or the heading
             ' that reports a changed symbol, and stops at whichever comes first.
-            For i = 0 To CInt(doc.all.length - 1)
-                Dim dormBreakHTML As mshtml.IHTMLElement = CType(doc.all.item(i), mshtml.IHTMLElement)
-                Select Case dormBreakHTML.tagName.ToLower()
+            For i = 0 To doc.all.length - 1
+                Dim htmlElement As mshtml.IHTMLElement = CType(doc.all.item(i), mshtml.IHTMLElement)
+                Select Case htmlElement.tagName.ToLower()
                     Case "h2"
                         ' Contains compares case-sensitively, so the upper-cased symbol is used.
-                        If dormBreakHTML.innerText.ToString().Contains("(" & sValue.StockSymbol & ")") Then
+                        If htmlElement.innerText.ToString().Contains("(" & sValue.StockSymbol & ")") Then
                             bSymbolInh2 = True
                             strVal = Nothing
-                            If dormBreakHTML.innerText <> "" Then
+                            If htmlElement.innerText <> "" Then
                                 ' The stored name is the whole heading text, so it keeps the
                                 ' "(symbol)" part; apostrophes are removed from it.
-                                sValue.CompanyName = Trim(dormBreakHTML.innerText.ToString())
+                                sValue.CompanyName = Trim(htmlElement.innerText.ToString())
                                 If sValue.CompanyName.Contains("(" & sValue.StockSymbol & ")") Then
                                     If sValue.CompanyName.Contains("'") Then
                                         sValue.CompanyName = sValue.CompanyName.Replace("'", "")
@@ -209,7 +208,7 @@ Public Class ClassGetBTSymbolData
                         ' This writes a row at once with the placeholder name and stops the first
                         ' pass. bSymbolInh2 is then False, so the not-found branch below runs but
                         ' leaves this row as it is.
-                        If dormBreakHTML.innerText.ToString().Contains("Changed Ticker Symbol") Then
+                        If htmlElement.innerText.ToString().Contains("Changed Ticker Symbol") Then
                             bIsChangedSym = True
                             strVal = Nothing
                             sValue.CompanyName = "_Ticker Symbol Changed"
@@ -237,35 +236,35 @@ Public Class ClassGetBTSymbolData
             If bOk = True Then
                 ' The second pass walks the whole document again from the start. Every field it
                 ' does not find keeps the value set by SetDefaultValues.
-                For j = 0 To CInt(doc.all.length - 1)
-                    Dim dormBreakHTML As mshtml.IHTMLElement = CType(doc.all.item(j), mshtml.IHTMLElement)
-                    Select Case dormBreakHTML.tagName.ToLower()
+                For j = 0 To doc.all.length - 1
+                    Dim htmlElement As mshtml.IHTMLElement = CType(doc.all.item(j), mshtml.IHTMLElement)
+                    Select Case htmlElement.tagName.ToLower()
                         Case "p"
-                            If Not dormBreakHTML.innerHTML = "" Then
+                            If Not htmlElement.innerHTML = "" Then
                                 ' The last trade and trade time are found by a marker inside the
                                 ' paragraph's HTML that holds the lower-case symbol. The table
                                 ' rows are matched on their visible text instead.
-                                If dormBreakHTML.innerHTML.Contains("yfs_l84_" & Symbol.ToLower()) Then
-                                    If Not dormBreakHTML.innerText = "" Then
-                                        strVal = Trim(dormBreakHTML.innerText)
+                                If htmlElement.innerHTML.Contains("yfs_l84_" & Symbol.ToLower()) Then
+                                    If Not htmlElement.innerText = "" Then
+                                        strVal = Trim(htmlElement.innerText)
                                         ' Val stops at a thousands separator, so commas go first.
                                         sValue.LastTrade = Val(strVal.Replace(",", ""))
                                         strVal = Nothing
                                     End If
                                 End If
-                                If dormBreakHTML.innerHTML.Contains("yfs_t53_" & Symbol.ToLower()) Then
-                                    If Not dormBreakHTML.innerText = "" Then
-                                        strVal = Trim(dormBreakHTML.innerText)
+                                If htmlElement.innerHTML.Contains("yfs_t53_" & Symbol.ToLower()) Then
+                                    If Not htmlElement.innerText = "" Then
+                                        strVal = Trim(htmlElement.innerText)
                                         arrString = strVal.Split("|")
                                         ' Every pass of both loops assigns the same piece, so the
                                         ' result is the trimmed text after the last comma of the
                                         ' part before the first "|", or that whole part when it has
                                         ' no comma. Example: "A, B | D" gives "B", "B | D" gives "B".
-                                        For k = 0 To CInt(UBound(arrString))
+                                        For k = 0 To UBound(arrString)
                                             arrString2 = arrString(0).Split(",")
-                                            For n As Integer = 0 To CInt(UBound(arrString2))
+                                            For n As Integer = 0 To UBound(arrString2)
                                                 strVal = arrString2(UBound(arrString2))
-                                                sValue.TradeTime = Trim(strVal).ToString()
+                                                sValue.TradeTime = Trim(strVal)
                                                 strVal = Nothing
                                             Next n
                                         Next k
@@ -273,15 +272,15 @@ Public Class ClassGetBTSymbolData
                                 End If
                             End If
                         Case "tr"
-                            If Not dormBreakHTML.innerText = "" Then
-                                strVal = dormBreakHTML.innerText
+                            If Not htmlElement.innerText = "" Then
+                                strVal = htmlElement.innerText
                                 If strVal.StartsWith("Prev Close:") Then
                                     arrString = strVal.Split(":")
                                     ' Split breaks the text at every colon, and the loop assigns
                                     ' once per piece, so the piece after the last colon decides.
                                     ' Val of the label piece gives 0 and is then overwritten.
                                     ' Example: "Prev Close:1,234.50" gives 1234.5.
-                                    For k = 0 To CInt(UBound(arrString))
+                                    For k = 0 To UBound(arrString)
                                         ' The N/A test compares the untrimmed second piece
                                         ' exactly. Other text that is not a number still gives 0
                                         ' through Val.
@@ -323,11 +322,11 @@ Public Class ClassGetBTSymbolData
                                 End If
                             End If
 
-                            If Not dormBreakHTML.innerText = "" Then
-                                strVal = dormBreakHTML.innerText
+                            If Not htmlElement.innerText = "" Then
+                                strVal = htmlElement.innerText
                                 If strVal.StartsWith("Open:") Then
                                     arrString = strVal.Split(":")
-                                    For k = 0 To CInt(UBound(arrString))
+                                    For k = 0 To UBound(arrString)
                                         If arrString(1) = "N/A" Or arrString(1) = "NA" Or arrString(1) = "Na" Or arrString(1) = "" Then
                                             strVal = 0.0
                                             sValue.Open = Val(Trim(strVal))
@@ -342,11 +341,11 @@ Public Class ClassGetBTSymbolData
                                 End If
                             End If
 
-                            If Not dormBreakHTML.innerText = "" Then
-                                strVal = dormBreakHTML.innerText
+                            If Not htmlElement.innerText = "" Then
+                                strVal = htmlElement.innerText
                                 If strVal.StartsWith("1y Target Est:") Then
                                     arrString = strVal.Split(":")
-                                    For k = 0 To CInt(UBound(arrString))
+                                    For k = 0 To UBound(arrString)
                                         If arrString(1) = "N/A" Or arrString(1) = "NA" Or arrString(1) = "Na" Or arrString(1) = "" Then
                                             strVal = 0.0
                                             sValue.OneYearTargetEst = Val(Trim(strVal))
@@ -361,11 +360,11 @@ Public Class ClassGetBTSymbolData
                                 End If
                             End If
 
-                            If Not dormBreakHTML.innerText = "" Then
-                                strVal = dormBreakHTML.innerText
+                            If Not htmlElement.innerText = "" Then
+                                strVal = htmlElement.innerText
                                 If strVal.StartsWith("Day's Range:") Then
                                     arrString = strVal.Split(":")
-                                    For k = 0 To CInt(UBound(arrString))
+                                    For k = 0 To UBound(arrString)
                                         ' Unlike the single-value rows, this test is a substring
                                         ' match, so any range text containing "NA", "Na" or "N/A"
                                         ' sets both ends to 0.
@@ -386,11 +385,11 @@ Public Class ClassGetBTSymbolData
                                 End If
                             End If
 
-                            If Not dormBreakHTML.innerText = "" Then
-                                strVal = dormBreakHTML.innerText
+                            If Not htmlElement.innerText = "" Then
+                                strVal = htmlElement.innerText
                                 If strVal.StartsWith("52wk Range:") Then
                                     arrString = strVal.Split(":")
-                                    For k = 0 To CInt(UBound(arrString))
+                                    For k = 0 To UBound(arrString)
                                         If arrString(1).Contains("N/A") Or arrString(1).Contains("NA") Or arrString(1).Contains("Na") Or arrString(1) = "" Then
                                             sValue.FiftyTwoWeekLow = 0.0
                                             sValue.FiftyTwoWeekHi = 0.0
@@ -408,11 +407,11 @@ Public Class ClassGetBTSymbolData
                                 End If
                             End If
 
-                            If Not dormBreakHTML.innerText = "" Then
-                                strVal = dormBreakHTML.innerText
+                            If Not htmlElement.innerText = "" Then
+                                strVal = htmlElement.innerText
                                 If strVal.StartsWith("Volume:") Then
                                     arrString = strVal.Split(":")
-                                    For k = 0 To CInt(UBound(arrString))
+                                    For k = 0 To UBound(arrString)
                                         If arrString(1) = "N/A" Or arrString(1) = "NA" Or arrString(1) = "Na" Or arrString(1) = "" Then
                                             strVal = 0.0
                                             sValue.Volume = Val(Trim(strVal))
@@ -427,11 +426,11 @@ Public Class ClassGetBTSymbolData
                                 End If
                             End If
 
-                            If Not dormBreakHTML.innerText = "" Then
-                                strVal = dormBreakHTML.innerText
+                            If Not htmlElement.innerText = "" Then
+                                strVal = htmlElement.innerText
                                 If strVal.StartsWith("Avg Vol (3m):") Then
                                     arrString = strVal.Split(":")
-                                    For k = 0 To CInt(UBound(arrString))
+                                    For k = 0 To UBound(arrString)
                                         If arrString(1) = "N/A" Or arrString(1) = "NA" Or arrString(1) = "Na" Or arrString(1) = "" Then
                                             strVal = 0.0
                                             sValue.AverageVolume3Months = Val(Trim(strVal))
@@ -446,11 +445,11 @@ Public Class ClassGetBTSymbolData
                                 End If
                             End If
 
-                            If Not dormBreakHTML.innerText = "" Then
-                                strVal = dormBreakHTML.innerText
+                            If Not htmlElement.innerText = "" Then
+                                strVal = htmlElement.innerText
                                 If strVal.StartsWith("P/E (ttm):") Then
                                     arrString = strVal.Split(":")
-                                    For k = 0 To CInt(UBound(arrString))
+                                    For k = 0 To UBound(arrString)
                                         If arrString(1) = "N/A" Or arrString(1) = "NA" Or arrString(1) = "Na" Or arrString(1) = "" Then
                                             strVal = 0.0
                                             sValue.TrailingPE = Val(Trim(strVal))
@@ -465,11 +464,11 @@ Public Class ClassGetBTSymbolData
                                 End If
                             End If
 
-                            If Not dormBreakHTML.innerText = "" Then
-                                strVal = dormBreakHTML.innerText
+                            If Not htmlElement.innerText = "" Then
+                                strVal = htmlElement.innerText
                                 If strVal.StartsWith("EPS (ttm):") Then
                                     arrString = strVal.Split(":")
-                                    For k = 0 To CInt(UBound(arrString))
+                                    For k = 0 To UBound(arrString)
                                         If arrString(1) = "N/A" Or arrString(1) = "NA" Or arrString(1) = "Na" Or arrString(1) = "" Then
                                             strVal = 0.0
                                             sValue.DilutedEPS = Val(Trim(strVal))

@@ -146,7 +146,6 @@ Public Class ClassStockQuote
             request = WebRequest.Create(url)
             response = request.GetResponse()
 
-            Dim headers As WebHeaderCollection = response.Headers
             respStream = response.GetResponseStream()
             reader = New StreamReader(respStream)
             sHTML = reader.ReadToEnd()

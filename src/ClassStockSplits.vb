@@ -159,15 +159,11 @@ Public Class ClassStockSplits
     Public Sub GetSplitData()
 
         Dim html As String = Nothing
-        Dim splits As String = Nothing
         Dim parseSplits() As String = Nothing
-        Dim stockSplitrow As Integer = 0
-        Dim splitsData As String = Nothing
         Dim dataFound As Boolean = False
         Dim sData As String = Nothing
         Dim SplitDataList As New ArrayList
         Dim doc As mshtml.IHTMLDocument2 = New mshtml.HTMLDocumentClass
-        Dim webHeaderCollection As WebHeaderCollection
         Dim request As HttpWebRequest = Nothing
         Dim response As HttpWebResponse = Nothing
         Dim respStream As Stream = Nothing
@@ -177,7 +173,6 @@ Public Class ClassStockSplits
 
             request = WebRequest.Create("http://biz.yahoo.com/c/" & yy & "/s" & mm & ".html")
             response = request.GetResponse()
-            webHeaderCollection = response.Headers
             respStream = response.GetResponseStream()
             readStream = New StreamReader(respStream)
             html = readStream.ReadToEnd()

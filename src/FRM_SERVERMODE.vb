@@ -50,7 +50,6 @@ Public Class FRM_SERVERMODE
         Dim answer As String
 
         Dim MyFbCommand As FirebirdSql.Data.FirebirdClient.FbCommand = Nothing
-        Dim UpdateString As String = Nothing
         Dim OldServerMode As String = ServerMode
         Dim OldSQLConnectionString As String = SQLConnectionString
 
