@@ -135,8 +135,6 @@ Function OpenSQLCommand() As String
     Dim oFD As New System.Windows.Forms.OpenFileDialog()
     Dim sFile As String = Nothing
     Dim sSQLCommand As String = Nothing
-    Dim sTemp As String = Nothing
-    Dim shMsg As New Collection()
 
     Try
         oFD.InitialDirectory = DBSearchFileLocation
@@ -161,7 +159,6 @@ Function OpenSQLCommand() As String
 End Function
 Sub SaveSQLCommand(ByVal SQL As String)
     Dim oSD = New System.Windows.Forms.SaveFileDialog
-    Dim sFile As String = Nothing
 
     Try
         oSD.InitialDirectory = DBSearchFileLocation
@@ -170,7 +167,6 @@ Sub SaveSQLCommand(ByVal SQL As String)
         If oSD.ShowDialog() = DialogResult.OK Then
             oSD.AddExtension = True
             oSD.SupportMultiDottedExtensions = True
-            sFile = oSD.FileName
             ' Any existing file is overwritten, not appended to.
             My.Computer.FileSystem.WriteAllText(oSD.FileName, SQL, False)
         End If
@@ -179,7 +175,7 @@ Sub SaveSQLCommand(ByVal SQL As String)
     End Try
 End Sub
 Function GetBasicQueryResult(ByVal bt_statement As String) As DataTable
-    Dim lojbDBAdapter As FbDataAdapter = New FbDataAdapter
+    Dim lobjDBAdapter As FbDataAdapter = New FbDataAdapter
     Dim lsSearchData As DataTable = New DataTable
 
     Dim sSearchSQL As String = Nothing
@@ -188,9 +184,9 @@ Function GetBasicQueryResult(ByVal bt_statement As String) As DataTable
     Try
         ' The statement runs exactly as given. On failure the result is Nothing.
         sSearchSQL = bt_statement
-        lojbDBAdapter = New FbDataAdapter(sSearchSQL, fbcon)
+        lobjDBAdapter = New FbDataAdapter(sSearchSQL, fbcon)
         ' Fill opens and closes the connection itself, so no explicit Open is needed.
-        lsSearchData.Clear() : lojbDBAdapter.Fill(lsSearchData)
+        lsSearchData.Clear() : lobjDBAdapter.Fill(lsSearchData)
         Return lsSearchData
     Catch ex As Exception
         Logger(ex.Message)
@@ -241,7 +237,6 @@ Function RestoreDatabaseFile()
     Dim oFD As New System.Windows.Forms.OpenFileDialog
     Dim lsRestoreFilePath As String
     Dim Result As String
-    Dim lsBackupFilePath As String
     Dim lsRestore = New FbRestore
     oFD.Filter = "FBK Files (*.FBK*)|*.FBK*"
     oFD.RestoreDirectory = True
@@ -295,8 +290,6 @@ Public Function RotateLogFile() As Boolean
         Dim sFileExtension1 As String = ".txt"
         Dim sFile As String = log_iFileLocation + sFileName + sFileExtension1
         Dim Fi As New System.IO.FileInfo(sFile)
-        Dim ByteCount As Int64 = 0
-        ByteCount = Fi.Length
 
         ' Rotation starts once the log passes 1048576 bytes (1 MiB). If the file cannot be read,
         ' the error is logged and the function returns its default False.
@@ -311,8 +304,6 @@ Public Function RotateAddUpdateLogFile() As Boolean
         Dim sFileExtension1 As String = ".txt"
         Dim sFile As String = log_iFileLocation + sFileName + sFileExtension1
         Dim Fi As New System.IO.FileInfo(sFile)
-        Dim ByteCount As Int64 = 0
-        ByteCount = Fi.Length
 
         If Fi.Length > 1048576 Then Return True Else Return False
     Catch ex As Exception
@@ -413,14 +404,9 @@ End Sub
 ''' </summary>
 Function ReadNotesFile(ByVal sNotesFileLocation As String)
     If My.Computer.FileSystem.FileExists(sNotesFileLocation) Then
-        Dim ltxtNotes As String
-        ltxtNotes = My.Computer.FileSystem.ReadAllText(sNotesFileLocation)
-
-        Return ltxtNotes
+        Return My.Computer.FileSystem.ReadAllText(sNotesFileLocation)
     Else
-        Dim ltxtNotes As String
-        ltxtNotes = Nothing
-        Return ltxtNotes
+        Return Nothing
     End If
 End Function
 Sub WriteToNotesFile(ByVal sNotesFileLocation As String, ByVal sText As String)
@@ -428,7 +414,6 @@ Sub WriteToNotesFile(ByVal sNotesFileLocation As String, ByVal sText As String)
 End Sub
 Sub CreateStockListFile(ByVal Letter As String, ByVal List As String)
     Try
-        Dim sFileName As String = Nothing
         Dim sFileExtension As String = "."
         ' The file name is the letter followed by a dot and has no extension.
         Dim sFile As String = input_iFileLocation + Letter + sFileExtension
@@ -454,7 +439,7 @@ Sub GetDBBackupSchedule(ByRef weekly As String, ByRef dayofweek As String, ByRef
     Dim lsSearchSQL As String = Nothing
     Dim lsSearchData As New DataTable
     Dim l_FbDataAdapter As New FbDataAdapter
-    Dim oFBConnectionString As New FbConnection(SQLConnectionString)
+    Dim oFBConnection As New FbConnection(SQLConnectionString)
     Try
 
         ' Only the row with ID 1 is read. Cells are taken by position: 1 weekly flag, 2 day, 3
@@ -462,7 +447,7 @@ Sub GetDBBackupSchedule(ByRef weekly As String, ByRef dayofweek As String, ByRef
         lsSearchSQL = "SELECT * FROM ""DBBACKUPSCHEDULE"" WHERE ""ID""=1"
 
 
-        l_FbDataAdapter = New FbDataAdapter(lsSearchSQL, oFBConnectionString)
+        l_FbDataAdapter = New FbDataAdapter(lsSearchSQL, oFBConnection)
         lsSearchData.Clear()
         l_FbDataAdapter.Fill(lsSearchData)
         ' The table is bound to the dialog's grid, and the values are then read back from row 0.
@@ -497,13 +482,13 @@ Sub GetDBUpdateSchedule(ByRef weekly As String, ByRef dayofweek As String, ByRef
     Dim lsSearchSQL As String = Nothing
     Dim lsSearchData As New DataTable
     Dim l_FbDataAdapter As New FbDataAdapter
-    Dim oFBConnectionString As New FbConnection(SQLConnectionString)
+    Dim oFBConnection As New FbConnection(SQLConnectionString)
     Try
 
         lsSearchSQL = "SELECT * FROM ""DBUPDATESCHEDULE"" WHERE ""ID""=1"
 
 
-        l_FbDataAdapter = New FbDataAdapter(lsSearchSQL, oFBConnectionString)
+        l_FbDataAdapter = New FbDataAdapter(lsSearchSQL, oFBConnection)
         lsSearchData.Clear()
         l_FbDataAdapter.Fill(lsSearchData)
         FRM_DBTASKSDIALOG.dgv1.DataSource = lsSearchData
