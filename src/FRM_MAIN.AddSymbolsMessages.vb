@@ -64,7 +64,7 @@ Partial Public Class FRM_MAIN
             ' Val turns the empty string from a 0 percent back into 0, so the first position is 0
             ' rather than a conversion error.
             pb_LoadData_BTAddSymbols.Position = CType(Val(PercentText), Integer)
-            pb_LoadData_BTAddSymbols.Text = (CType(Val(PercentText), Double)).ToString + "% Completed"
+            pb_LoadData_BTAddSymbols.Text = Val(PercentText).ToString + "% Completed"
         Catch ex As Exception
             ErrMsg = Now.ToString + ", GetBTAddSymbolsMessage()_Exception Error, Message=" + ex.Message
             Logger(ErrMsg)
@@ -108,7 +108,7 @@ Partial Public Class FRM_MAIN
                 btn_BTAddSymbolsData.Text = "Add Symbols && Data"
             End If
             pb_LoadData_BTAddSymbolsData.Position = CType(Val(PercentText), Integer)
-            pb_LoadData_BTAddSymbolsData.Text = (CType(Val(PercentText), Double)).ToString + "% Completed"
+            pb_LoadData_BTAddSymbolsData.Text = Val(PercentText).ToString + "% Completed"
         Catch ex As Exception
             ErrMsg = Now.ToString + ", GetQTAddSymbolsDataMessage()_Exception Error, Message=" + ex.Message
             Logger(ErrMsg)
@@ -144,14 +144,12 @@ Partial Public Class FRM_MAIN
             If Index = iBTTotalPopUpAddSymbolsData Then
                 ErrMsg = "<END> " + ThreadName + " ID = " + tBTPopUpAddSymbolsData.ManagedThreadId.ToString + " Thread State = " + tBTPopUpAddSymbolsData.ThreadState.ToString()
                 Logger(ErrMsg)
-                ' Items(3) is picked by position, so reordering bt_PopUpMenu changes which item
-                ' gets this caption.
-                bt_PopUpMenu.Items(3).Text = "Add Symbol(s) && Data"
+                bt_PopUpMenu_AddSymbolsData.Text = "Add Symbol(s) && Data"
             End If
             ' A zero or failed percentage still leaves this bar at its last position only if the
             ' Catch was reached first; otherwise it moves on every report, whatever the status.
             pb_Main_AddJob.Position = CType(Val(PercentText), Integer)
-            pb_Main_AddJob.Text = (CType(Val(PercentText), Double)).ToString + "% Completed"
+            pb_Main_AddJob.Text = Val(PercentText).ToString + "% Completed"
         Catch ex As Exception
             ErrMsg = Now.ToString + ", GetQTPopUpAddSymbolsDataMessage()_Exception Error, Message=" + ex.Message
             Logger(ErrMsg)
@@ -189,12 +187,10 @@ Partial Public Class FRM_MAIN
             If Index = iBTTotalPopUpUpdateSymbols Then
                 ErrMsg = "<END> " + ThreadName + " ID = " + tBTPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tBTPopUpUpdateSymbolsData.ThreadState.ToString()
                 AddUpdateLogger(ErrMsg)
-                ' Items(4) is picked by position as well, so it must stay the update entry of
-                ' bt_PopUpMenu.
-                bt_PopUpMenu.Items(4).Text = "Update Selection"
+                bt_PopUpMenu_UpdateSymbolsData.Text = "Update Selection"
             End If
             pb_Main_UpdateJob.Position = CType(Val(PercentText), Integer)
-            pb_Main_UpdateJob.Text = (CType(Val(PercentText), Double)).ToString + "% Completed"
+            pb_Main_UpdateJob.Text = Val(PercentText).ToString + "% Completed"
         Catch ex As Exception
             ErrMsg = Now.ToString + ", GetQTPopUpUpdateSymbolsDataMessage()_Exception Error, Message=" + ex.Message
             AddUpdateLogger(ErrMsg)
@@ -242,7 +238,7 @@ Partial Public Class FRM_MAIN
                 btn_ATAddSymbols.Text = "Add Symbols"
             End If
             pb_LoadData_ATAddSymbols.Position = CType(Val(PercentText), Integer)
-            pb_LoadData_ATAddSymbols.Text = (CType(Val(PercentText), Double)).ToString + "% Completed"
+            pb_LoadData_ATAddSymbols.Text = Val(PercentText).ToString + "% Completed"
         Catch ex As Exception
             ErrMsg = Now.ToString + ", GetMTAddSymbolsMessage()_Exception Error, Message=" + ex.Message
             Logger(ErrMsg)
@@ -284,7 +280,7 @@ Partial Public Class FRM_MAIN
                 btn_ATAddSymbolsData.Text = "Add Symbols && Data"
             End If
             pb_LoadData_ATAddSymbolsData.Position = CType(Val(PercentText), Integer)
-            pb_LoadData_ATAddSymbolsData.Text = (CType(Val(PercentText), Double)).ToString + "% Completed"
+            pb_LoadData_ATAddSymbolsData.Text = Val(PercentText).ToString + "% Completed"
         Catch ex As Exception
             ErrMsg = Now.ToString + ", GetATAddSymbolsDataMessage()_Exception Error, Message=" + ex.Message
             Logger(ErrMsg)

@@ -107,7 +107,7 @@ Partial Public Class FRM_MAIN
         Dim cSymbols As Collection = SelectedSymbols()
         If cSymbols Is Nothing Then Exit Sub
 
-        bt_PopUpMenu.Items(3).Text = "Adding Symbol(s) && Data..."
+        bt_PopUpMenu_AddSymbolsData.Text = "Adding Symbol(s) && Data..."
         If TableName = sBASICTABLE Then
             tBTPopUpAddSymbolsData = StartDataJob(TableName, cSymbols, AddressOf GetBTPopUpAddSymbolsDataMessage, iBTTotalPopUpAddSymbolsData, tBTPopUpAddSymbolsDataName)
         Else
@@ -119,7 +119,7 @@ Partial Public Class FRM_MAIN
         Dim cSymbols As Collection = SelectedSymbols()
         If cSymbols Is Nothing Then Exit Sub
 
-        bt_PopUpMenu.Items(4).Text = "Updating Selection..."
+        bt_PopUpMenu_UpdateSymbolsData.Text = "Updating Selection..."
         If TableName = sBASICTABLE Then
             tBTPopUpUpdateSymbolsData = StartDataJob(TableName, cSymbols, AddressOf GetBTPopUpUpdateSymbolsDataMessage, iBTTotalPopUpUpdateSymbols, tBTPopUpUpdateSymbolsDataName)
         Else
@@ -131,7 +131,7 @@ Partial Public Class FRM_MAIN
         Dim cSymbols As Collection = SelectedSymbols()
         If cSymbols Is Nothing Then Exit Sub
 
-        at_PopUpMenu.Items(3).Text = "Adding Symbol(s) && Data..."
+        at_PopUpMenu_AddSymbolsData.Text = "Adding Symbol(s) && Data..."
         If TableName = sADVANCETABLE Then
             tToolATPopUpAddSymbolsData = StartDataJob(TableName, cSymbols, AddressOf GetToolATPopUpAddSymbolsDataMessage, iToolATTotalPopUpAddSymbolsData, tToolATPopUpAddSymbolsDataName)
         Else
@@ -143,7 +143,7 @@ Partial Public Class FRM_MAIN
         Dim cSymbols As Collection = SelectedSymbols()
         If cSymbols Is Nothing Then Exit Sub
 
-        at_PopUpMenu.Items(4).Text = "Updating Selection..."
+        at_PopUpMenu_Update.Text = "Updating Selection..."
         If TableName = sADVANCETABLE Then
             tToolATPopUpUpdateSymbolsData = StartDataJob(TableName, cSymbols, AddressOf GetToolATPopUpUpdateSymbolsDataMessage, iToolATTotalPopUpUpdateSymbols, tToolATPopUpUpdateSymbolsDataName)
         Else

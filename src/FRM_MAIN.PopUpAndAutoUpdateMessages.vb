@@ -18,192 +18,186 @@ Partial Public Class FRM_MAIN
     ''' </summary>
     Public Sub GetATPopUpAddSymbolsDataMessage(ByVal DT As String, ByVal ThreadName As String, ByVal Symbol As String, ByVal Index As Integer, ByVal Message As String, ByVal Note As String)
 
-        Dim sLogFile As String = Nothing
+        Dim sLogEntry As String = Nothing
         Dim iPercentage As Integer = 0
-        Dim sTransfer As String = Nothing
+        Dim sPercentText As String = Nothing
         ' Percent is Index over the job total, rounded to the nearest whole number, so 1 of 3
         ' gives 33 and 2 of 3 gives 67. This runs before the Try, so a total of zero makes CInt
         ' throw OverflowException to the caller instead of being logged.
-        iPercentage = CInt((CDbl(Index) / CDbl(iATTotalPopUpAddSymbolsData)) * 100)
+        iPercentage = CInt(Index / iATTotalPopUpAddSymbolsData * 100)
         ' The "###" format writes zero as an empty string, and Val("") returns 0 below, so the
         ' first report still shows "0% Completed".
-        sTransfer = iPercentage.ToString("###")
+        sPercentText = iPercentage.ToString("###")
 
         Try
 
             ' A BEGIN line is written on every call, not only the first one. The thread field must
             ' already be assigned; if it is Nothing, the exception is caught and logged, and the
             ' progress bar is not moved.
-            sLogFile = "<BEGIN> " + ThreadName + " ID = " + tATPopUpAddSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tATPopUpAddSymbolsData.ThreadState.ToString
-            AddUpdateLogger(sLogFile)
+            sLogEntry = "<BEGIN> " + ThreadName + " ID = " + tATPopUpAddSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tATPopUpAddSymbolsData.ThreadState.ToString
+            AddUpdateLogger(sLogEntry)
 
             ' Message must be exactly COMPLETED, EXISTED or FAILED to get a result line. Any other
             ' value writes no result line, but the percent is still shown.
             If Message = "COMPLETED" Then
-                sLogFile = Index.ToString + " of " + iATTotalPopUpAddSymbolsData.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iATTotalPopUpAddSymbolsData.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "COMPLETED (NEW), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Message = "EXISTED" Then
-                sLogFile = Index.ToString + " of " + iATTotalPopUpAddSymbolsData.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iATTotalPopUpAddSymbolsData.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "EXISTED (UPDATED), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Message = "FAILED" Then
-                sLogFile = Index.ToString + " of " + iATTotalPopUpAddSymbolsData.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iATTotalPopUpAddSymbolsData.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "FAILED, " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             ' The job counts as finished only when Index equals the total, so Index runs from 1 to
             ' the total. If the last index is never reported, the END line is not written and the
             ' caption is not reset.
             If Index = iATTotalPopUpAddSymbolsData Then
-                sLogFile = "<END> " + ThreadName + " ID = " + tATPopUpAddSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tATPopUpAddSymbolsData.ThreadState.ToString
-                AddUpdateLogger(sLogFile)
-                ' The menu item is found by position, so reordering bt_PopUpMenu changes which
-                ' caption is reset. In ToolStrip text "&&" shows as a single "&" rather than a
-                ' mnemonic.
-                Me.bt_PopUpMenu.Items(3).Text = "Add Symbol(s) && Data"
+                sLogEntry = "<END> " + ThreadName + " ID = " + tATPopUpAddSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tATPopUpAddSymbolsData.ThreadState.ToString
+                AddUpdateLogger(sLogEntry)
+                ' In ToolStrip text "&&" shows as a single "&" rather than a mnemonic.
+                Me.bt_PopUpMenu_AddSymbolsData.Text = "Add Symbol(s) && Data"
             End If
 
             ' The bar is updated after logging, so a failure while logging leaves the bar at its
             ' previous position.
-            Me.pb_Main_AddJob.Position = CInt(Val(sTransfer))
-            Me.pb_Main_AddJob.Text = Val(sTransfer).ToString() + "% Completed"
+            Me.pb_Main_AddJob.Position = CInt(Val(sPercentText))
+            Me.pb_Main_AddJob.Text = Val(sPercentText).ToString() + "% Completed"
 
         Catch ex As Exception
             ' The timestamp uses the current culture's date format, so the log text depends on
             ' machine settings.
-            Dim thisDate As Date = Now
-            sLogFile = thisDate.ToString.ToString + ", " + "GetMTPopUpAddSymbolsDataMessage()_Exception Error, Message=" + ex.Message
-            AddUpdateLogger(sLogFile)
+            sLogEntry = Now.ToString + ", " + "GetMTPopUpAddSymbolsDataMessage()_Exception Error, Message=" + ex.Message
+            AddUpdateLogger(sLogEntry)
         End Try
 
     End Sub
     ''' <summary>
     ''' Same steps as the add report, but for the update job. It uses iATTotalPopUpUpdateSymbols as
-    ''' the denominator, pb_Main_UpdateJob for progress, and item 4 of bt_PopUpMenu for the caption.
+    ''' the denominator, pb_Main_UpdateJob for progress, and bt_PopUpMenu_UpdateSymbolsData for the caption.
     ''' It must run on the UI thread.
     ''' </summary>
     Public Sub GetATPopUpUpdateSymbolsDataMessage(ByVal DT As String, ByVal ThreadName As String, ByVal Symbol As String, ByVal Index As Integer, ByVal Message As String, ByVal Note As String)
 
-        Dim sLogFile As String = Nothing
+        Dim sLogEntry As String = Nothing
         Dim iPercentage As Integer = 0
-        Dim sTransfer As String = Nothing
-        iPercentage = CInt((CDbl(Index) / CDbl(iATTotalPopUpUpdateSymbols)) * 100)
-        sTransfer = iPercentage.ToString("###")
+        Dim sPercentText As String = Nothing
+        iPercentage = CInt(Index / iATTotalPopUpUpdateSymbols * 100)
+        sPercentText = iPercentage.ToString("###")
 
         Try
 
-            sLogFile = "<BEGIN> " + ThreadName + " ID = " + tATPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tATPopUpUpdateSymbolsData.ThreadState.ToString
-            AddUpdateLogger(sLogFile)
+            sLogEntry = "<BEGIN> " + ThreadName + " ID = " + tATPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tATPopUpUpdateSymbolsData.ThreadState.ToString
+            AddUpdateLogger(sLogEntry)
 
             If Message = "COMPLETED" Then
-                sLogFile = Index.ToString + " of " + iATTotalPopUpUpdateSymbols.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iATTotalPopUpUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "COMPLETED (NEW), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Message = "EXISTED" Then
-                sLogFile = Index.ToString + " of " + iATTotalPopUpUpdateSymbols.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iATTotalPopUpUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "EXISTED (UPDATED), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Message = "FAILED" Then
-                sLogFile = Index.ToString + " of " + iATTotalPopUpUpdateSymbols.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iATTotalPopUpUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "FAILED, " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Index = iATTotalPopUpUpdateSymbols Then
-                sLogFile = "<END> " + ThreadName + " ID = " + tATPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tATPopUpUpdateSymbolsData.ThreadState.ToString
-                AddUpdateLogger(sLogFile)
-                ' Item 4 is matched by position, as in the add report.
-                Me.bt_PopUpMenu.Items(4).Text = "Update Selection"
+                sLogEntry = "<END> " + ThreadName + " ID = " + tATPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tATPopUpUpdateSymbolsData.ThreadState.ToString
+                AddUpdateLogger(sLogEntry)
+                Me.bt_PopUpMenu_UpdateSymbolsData.Text = "Update Selection"
             End If
 
-            Me.pb_Main_UpdateJob.Position = CInt(Val(sTransfer))
-            Me.pb_Main_UpdateJob.Text = Val(sTransfer).ToString() + "% Completed"
+            Me.pb_Main_UpdateJob.Position = CInt(Val(sPercentText))
+            Me.pb_Main_UpdateJob.Text = Val(sPercentText).ToString() + "% Completed"
 
         Catch ex As Exception
-            Dim thisDate As Date = Now
-            sLogFile = thisDate.ToString.ToString + ", " + "GetMTPopUpUpdateSymbolsDataMessage()_Exception Error, Message=" + ex.Message
-            AddUpdateLogger(sLogFile)
+            sLogEntry = Now.ToString + ", " + "GetMTPopUpUpdateSymbolsDataMessage()_Exception Error, Message=" + ex.Message
+            AddUpdateLogger(sLogEntry)
         End Try
 
     End Sub
 
     ''' <summary>
     ''' Per-symbol report for the tool add job. It uses iToolATTotalPopUpAddSymbolsData as the
-    ''' denominator, pb_Tool_AddJob for progress, and item 3 of at_PopUpMenu. It must run on the UI
-    ''' thread.
+    ''' denominator, pb_Tool_AddJob for progress, and at_PopUpMenu_AddSymbolsData. It must run on
+    ''' the UI thread.
     ''' </summary>
     Public Sub GetToolATPopUpAddSymbolsDataMessage(ByVal DT As String, ByVal ThreadName As String, ByVal Symbol As String, ByVal Index As Integer, ByVal Message As String, ByVal Note As String)
 
-        Dim sLogFile As String = Nothing
+        Dim sLogEntry As String = Nothing
         Dim iPercentage As Integer = 0
-        Dim sTransfer As String = Nothing
-        iPercentage = CInt((CDbl(Index) / CDbl(iToolATTotalPopUpAddSymbolsData)) * 100)
-        sTransfer = iPercentage.ToString("###")
+        Dim sPercentText As String = Nothing
+        iPercentage = CInt(Index / iToolATTotalPopUpAddSymbolsData * 100)
+        sPercentText = iPercentage.ToString("###")
 
         Try
 
-            sLogFile = "<BEGIN> " + ThreadName + " ID = " + tToolATPopUpAddSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolATPopUpAddSymbolsData.ThreadState.ToString
-            AddUpdateLogger(sLogFile)
+            sLogEntry = "<BEGIN> " + ThreadName + " ID = " + tToolATPopUpAddSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolATPopUpAddSymbolsData.ThreadState.ToString
+            AddUpdateLogger(sLogEntry)
 
             If Message = "COMPLETED" Then
-                sLogFile = Index.ToString + " of " + iToolATTotalPopUpAddSymbolsData.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iToolATTotalPopUpAddSymbolsData.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "COMPLETED (NEW), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Message = "EXISTED" Then
-                sLogFile = Index.ToString + " of " + iToolATTotalPopUpAddSymbolsData.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iToolATTotalPopUpAddSymbolsData.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "EXISTED (UPDATED), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Message = "FAILED" Then
-                sLogFile = Index.ToString + " of " + iToolATTotalPopUpAddSymbolsData.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iToolATTotalPopUpAddSymbolsData.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "FAILED, " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Index = iToolATTotalPopUpAddSymbolsData Then
-                sLogFile = "<END> " + ThreadName + " ID = " + tToolATPopUpAddSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolATPopUpAddSymbolsData.ThreadState.ToString
-                AddUpdateLogger(sLogFile)
-                Me.at_PopUpMenu.Items(3).Text = "Add Symbol(s) && Data"
+                sLogEntry = "<END> " + ThreadName + " ID = " + tToolATPopUpAddSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolATPopUpAddSymbolsData.ThreadState.ToString
+                AddUpdateLogger(sLogEntry)
+                Me.at_PopUpMenu_AddSymbolsData.Text = "Add Symbol(s) && Data"
             End If
 
-            Me.pb_Tool_AddJob.Position = CInt(Val(sTransfer))
-            Me.pb_Tool_AddJob.Text = Val(sTransfer).ToString() + "% Completed"
+            Me.pb_Tool_AddJob.Position = CInt(Val(sPercentText))
+            Me.pb_Tool_AddJob.Text = Val(sPercentText).ToString() + "% Completed"
 
         Catch ex As Exception
-            Dim thisDate As Date = Now
-            sLogFile = thisDate.ToString.ToString + ", " + "GetToolATPopUpAddSymbolsDataMessage()_Exception Error, Message=" + ex.Message
-            AddUpdateLogger(sLogFile)
+            sLogEntry = Now.ToString + ", " + "GetToolATPopUpAddSymbolsDataMessage()_Exception Error, Message=" + ex.Message
+            AddUpdateLogger(sLogEntry)
         End Try
 
     End Sub
@@ -214,171 +208,168 @@ Partial Public Class FRM_MAIN
     ''' </summary>
     Public Sub GetToolBTPopUpAddSymbolsDataMessage(ByVal DT As String, ByVal ThreadName As String, ByVal Symbol As String, ByVal Index As Integer, ByVal Message As String, ByVal Note As String)
 
-        Dim sLogFile As String = Nothing
+        Dim sLogEntry As String = Nothing
         Dim iPercentage As Integer = 0
-        Dim sTransfer As String = Nothing
-        iPercentage = CInt((CDbl(Index) / CDbl(iToolBTTotalPopUpAddSymbolsData)) * 100)
-        sTransfer = iPercentage.ToString("###")
+        Dim sPercentText As String = Nothing
+        iPercentage = CInt(Index / iToolBTTotalPopUpAddSymbolsData * 100)
+        sPercentText = iPercentage.ToString("###")
 
         Try
 
-            sLogFile = "<BEGIN> " + ThreadName + " ID = " + tToolBTPopUpAddSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolBTPopUpAddSymbolsData.ThreadState.ToString
-            AddUpdateLogger(sLogFile)
+            sLogEntry = "<BEGIN> " + ThreadName + " ID = " + tToolBTPopUpAddSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolBTPopUpAddSymbolsData.ThreadState.ToString
+            AddUpdateLogger(sLogEntry)
 
             If Message = "COMPLETED" Then
-                sLogFile = Index.ToString + " of " + iToolBTTotalPopUpAddSymbolsData.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iToolBTTotalPopUpAddSymbolsData.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "COMPLETED (NEW), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Message = "EXISTED" Then
-                sLogFile = Index.ToString + " of " + iToolBTTotalPopUpAddSymbolsData.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iToolBTTotalPopUpAddSymbolsData.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "EXISTED (UPDATED), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Message = "FAILED" Then
-                sLogFile = Index.ToString + " of " + iToolBTTotalPopUpAddSymbolsData.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iToolBTTotalPopUpAddSymbolsData.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "FAILED, " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Index = iToolBTTotalPopUpAddSymbolsData Then
-                sLogFile = "<END> " + ThreadName + " ID = " + tToolBTPopUpAddSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolBTPopUpAddSymbolsData.ThreadState.ToString
-                AddUpdateLogger(sLogFile)
-                Me.at_PopUpMenu.Items(3).Text = "Add Symbol(s) && Data"
+                sLogEntry = "<END> " + ThreadName + " ID = " + tToolBTPopUpAddSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolBTPopUpAddSymbolsData.ThreadState.ToString
+                AddUpdateLogger(sLogEntry)
+                Me.at_PopUpMenu_AddSymbolsData.Text = "Add Symbol(s) && Data"
             End If
 
-            Me.pb_Tool_AddJob.Position = CInt(Val(sTransfer))
-            Me.pb_Tool_AddJob.Text = Val(sTransfer).ToString() + "% Completed"
+            Me.pb_Tool_AddJob.Position = CInt(Val(sPercentText))
+            Me.pb_Tool_AddJob.Text = Val(sPercentText).ToString() + "% Completed"
 
         Catch ex As Exception
-            Dim thisDate As Date = Now
-            sLogFile = thisDate.ToString.ToString + ", " + "GetToolATPopUpAddSymbolsDataMessage()_Exception Error, Message=" + ex.Message
-            AddUpdateLogger(sLogFile)
+            sLogEntry = Now.ToString + ", " + "GetToolATPopUpAddSymbolsDataMessage()_Exception Error, Message=" + ex.Message
+            AddUpdateLogger(sLogEntry)
         End Try
 
     End Sub
 
     ''' <summary>
     ''' Per-symbol report for the tool update job. It uses iToolATTotalPopUpUpdateSymbols as the
-    ''' denominator, pb_Tool_UpdateJob for progress, and item 4 of at_PopUpMenu. It must run on the
-    ''' UI thread.
+    ''' denominator, pb_Tool_UpdateJob for progress, and at_PopUpMenu_Update. It must run on the UI
+    ''' thread.
     ''' </summary>
     Public Sub GetToolATPopUpUpdateSymbolsDataMessage(ByVal DT As String, ByVal ThreadName As String, ByVal Symbol As String, ByVal Index As Integer, ByVal Message As String, ByVal Note As String)
 
-        Dim sLogFile As String = Nothing
+        Dim sLogEntry As String = Nothing
         Dim iPercentage As Integer = 0
-        Dim sTransfer As String = Nothing
-        iPercentage = CInt((CDbl(Index) / CDbl(iToolATTotalPopUpUpdateSymbols)) * 100)
-        sTransfer = iPercentage.ToString("###")
+        Dim sPercentText As String = Nothing
+        iPercentage = CInt(Index / iToolATTotalPopUpUpdateSymbols * 100)
+        sPercentText = iPercentage.ToString("###")
 
         Try
 
-            sLogFile = "<BEGIN> " + ThreadName + " ID = " + tToolATPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolATPopUpUpdateSymbolsData.ThreadState.ToString
-            AddUpdateLogger(sLogFile)
+            sLogEntry = "<BEGIN> " + ThreadName + " ID = " + tToolATPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolATPopUpUpdateSymbolsData.ThreadState.ToString
+            AddUpdateLogger(sLogEntry)
 
             If Message = "COMPLETED" Then
-                sLogFile = Index.ToString + " of " + iToolATTotalPopUpUpdateSymbols.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iToolATTotalPopUpUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "COMPLETED (NEW), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Message = "EXISTED" Then
-                sLogFile = Index.ToString + " of " + iToolATTotalPopUpUpdateSymbols.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iToolATTotalPopUpUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "EXISTED (UPDATED), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Message = "FAILED" Then
-                sLogFile = Index.ToString + " of " + iToolATTotalPopUpUpdateSymbols.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iToolATTotalPopUpUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "FAILED, " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Index = iToolATTotalPopUpUpdateSymbols Then
-                sLogFile = "<END> " + ThreadName + " ID = " + tToolATPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolATPopUpUpdateSymbolsData.ThreadState.ToString
-                AddUpdateLogger(sLogFile)
-                Me.at_PopUpMenu.Items(4).Text = "Update Selection"
+                sLogEntry = "<END> " + ThreadName + " ID = " + tToolATPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolATPopUpUpdateSymbolsData.ThreadState.ToString
+                AddUpdateLogger(sLogEntry)
+                Me.at_PopUpMenu_Update.Text = "Update Selection"
             End If
 
-            Me.pb_Tool_UpdateJob.Position = CInt(Val(sTransfer))
-            Me.pb_Tool_UpdateJob.Text = Val(sTransfer).ToString() + "% Completed"
+            Me.pb_Tool_UpdateJob.Position = CInt(Val(sPercentText))
+            Me.pb_Tool_UpdateJob.Text = Val(sPercentText).ToString() + "% Completed"
 
         Catch ex As Exception
-            Dim thisDate As Date = Now
-            sLogFile = thisDate.ToString.ToString + ", " + "GetToolBTPopUpUpdateSymbolsDataMessage()_Exception Error, Message=" + ex.Message
-            AddUpdateLogger(sLogFile)
+            sLogEntry = Now.ToString + ", " + "GetToolBTPopUpUpdateSymbolsDataMessage()_Exception Error, Message=" + ex.Message
+            AddUpdateLogger(sLogEntry)
         End Try
 
     End Sub
     ''' <summary>
     ''' Per-symbol report for the job held in tToolBTPopUpUpdateSymbolsData, using
     ''' iToolBTTotalPopUpUpdateSymbols as its denominator. It shares pb_Tool_UpdateJob and
-    ''' at_PopUpMenu item 4 with the report above. It must run on the UI thread.
+    ''' at_PopUpMenu_Update with the report above. It must run on the UI thread.
     ''' </summary>
     Public Sub GetToolBTPopUpUpdateSymbolsDataMessage(ByVal DT As String, ByVal ThreadName As String, ByVal Symbol As String, ByVal Index As Integer, ByVal Message As String, ByVal Note As String)
 
-        Dim sLogFile As String = Nothing
+        Dim sLogEntry As String = Nothing
         Dim iPercentage As Integer = 0
-        Dim sTransfer As String = Nothing
-        iPercentage = CInt((CDbl(Index) / CDbl(iToolBTTotalPopUpUpdateSymbols)) * 100)
-        sTransfer = iPercentage.ToString("###")
+        Dim sPercentText As String = Nothing
+        iPercentage = CInt(Index / iToolBTTotalPopUpUpdateSymbols * 100)
+        sPercentText = iPercentage.ToString("###")
 
         Try
 
-            sLogFile = "<BEGIN> " + ThreadName + " ID = " + tToolBTPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolBTPopUpUpdateSymbolsData.ThreadState.ToString
-            AddUpdateLogger(sLogFile)
+            sLogEntry = "<BEGIN> " + ThreadName + " ID = " + tToolBTPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolBTPopUpUpdateSymbolsData.ThreadState.ToString
+            AddUpdateLogger(sLogEntry)
 
             If Message = "COMPLETED" Then
-                sLogFile = Index.ToString + " of " + iToolBTTotalPopUpUpdateSymbols.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iToolBTTotalPopUpUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "COMPLETED (NEW), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Message = "EXISTED" Then
-                sLogFile = Index.ToString + " of " + iToolBTTotalPopUpUpdateSymbols.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iToolBTTotalPopUpUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "EXISTED (UPDATED), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Message = "FAILED" Then
-                sLogFile = Index.ToString + " of " + iToolBTTotalPopUpUpdateSymbols.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iToolBTTotalPopUpUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "FAILED, " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
             End If
             If Index = iToolBTTotalPopUpUpdateSymbols Then
-                sLogFile = "<END> " + ThreadName + " ID = " + tToolBTPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolBTPopUpUpdateSymbolsData.ThreadState.ToString
-                AddUpdateLogger(sLogFile)
-                Me.at_PopUpMenu.Items(4).Text = "Update Selection"
+                sLogEntry = "<END> " + ThreadName + " ID = " + tToolBTPopUpUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tToolBTPopUpUpdateSymbolsData.ThreadState.ToString
+                AddUpdateLogger(sLogEntry)
+                Me.at_PopUpMenu_Update.Text = "Update Selection"
             End If
 
-            Me.pb_Tool_UpdateJob.Position = CInt(Val(sTransfer))
-            Me.pb_Tool_UpdateJob.Text = Val(sTransfer).ToString() + "% Completed"
+            Me.pb_Tool_UpdateJob.Position = CInt(Val(sPercentText))
+            Me.pb_Tool_UpdateJob.Text = Val(sPercentText).ToString() + "% Completed"
 
         Catch ex As Exception
-            Dim thisDate As Date = Now
-            sLogFile = thisDate.ToString.ToString + ", " + "GetToolATPopUpUpdateSymbolsDataMessage()_Exception Error, Message=" + ex.Message
-            AddUpdateLogger(sLogFile)
+            sLogEntry = Now.ToString + ", " + "GetToolATPopUpUpdateSymbolsDataMessage()_Exception Error, Message=" + ex.Message
+            AddUpdateLogger(sLogEntry)
         End Try
 
     End Sub
@@ -394,60 +385,59 @@ Partial Public Class FRM_MAIN
     ''' </summary>
     Public Sub GetBTAutoUpdateSymbolsDataMessage(ByVal DT As String, ByVal ThreadName As String, ByVal Symbol As String, ByVal Index As Integer, ByVal Message As String, ByVal Note As String)
 
-        Dim sLogFile As String = Nothing
+        Dim sLogEntry As String = Nothing
         Dim iPercentage As Integer = 0
-        Dim sTransfer As String = Nothing
-        iPercentage = CInt((CDbl(Index) / CDbl(iBTAutoUpdateSymbols)) * 100)
-        sTransfer = iPercentage.ToString("###")
+        Dim sPercentText As String = Nothing
+        iPercentage = CInt(Index / iBTAutoUpdateSymbols * 100)
+        sPercentText = iPercentage.ToString("###")
 
         Try
 
-            sLogFile = "<BEGIN> " + ThreadName + " ID = " + tBTAutoUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tBTAutoUpdateSymbolsData.ThreadState.ToString
-            AddUpdateLogger(sLogFile)
+            sLogEntry = "<BEGIN> " + ThreadName + " ID = " + tBTAutoUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tBTAutoUpdateSymbolsData.ThreadState.ToString
+            AddUpdateLogger(sLogEntry)
 
             If Message = "COMPLETED" Then
-                sLogFile = Index.ToString + " of " + iBTAutoUpdateSymbols.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iBTAutoUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "COMPLETED (NEW), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
                 ' The label text is the same for new, existing and failed symbols, so only the log
                 ' tells them apart. For example, the 5th of 20 shows "Processed 5 of 20 (symbol)".
                 lbl_BTAutoUpdateSymbolsMessage.Text = "Processed " + Index.ToString + " of " + iBTAutoUpdateSymbols.ToString + " (" + Symbol + ")"
             End If
             If Message = "EXISTED" Then
-                sLogFile = Index.ToString + " of " + iBTAutoUpdateSymbols.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iBTAutoUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "EXISTED (UPDATED), " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
                 lbl_BTAutoUpdateSymbolsMessage.Text = "Processed " + Index.ToString + " of " + iBTAutoUpdateSymbols.ToString + " (" + Symbol + ")"
             End If
             If Message = "FAILED" Then
-                sLogFile = Index.ToString + " of " + iBTAutoUpdateSymbols.ToString + ", " + _
+                sLogEntry = Index.ToString + " of " + iBTAutoUpdateSymbols.ToString + ", " + _
                            DT + ", " + _
                            Symbol + ", " + _
                            "FAILED, " + _
                            "ERRORMESSAGE = " + Note
-                AddUpdateLogger(sLogFile)
+                AddUpdateLogger(sLogEntry)
                 lbl_BTAutoUpdateSymbolsMessage.Text = "Processed " + Index.ToString + " of " + iBTAutoUpdateSymbols.ToString + " (" + Symbol + ")"
             End If
             ' The button caption is reset only when Index reaches iBTAutoUpdateSymbols.
             If Index = iBTAutoUpdateSymbols Then
-                sLogFile = "<END> " + ThreadName + " ID = " + tBTAutoUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tBTAutoUpdateSymbolsData.ThreadState.ToString
-                AddUpdateLogger(sLogFile)
+                sLogEntry = "<END> " + ThreadName + " ID = " + tBTAutoUpdateSymbolsData.ManagedThreadId.ToString + "  Thread State = " + tBTAutoUpdateSymbolsData.ThreadState.ToString
+                AddUpdateLogger(sLogEntry)
                 btn_UpdateBasicDBTable.Text = "Update"
             End If
 
-            Me.pb_LoadData_UpdateBT.Position = CInt(Val(sTransfer))
-            Me.pb_LoadData_UpdateBT.Text = Val(sTransfer).ToString() + "% Completed"
+            Me.pb_LoadData_UpdateBT.Position = CInt(Val(sPercentText))
+            Me.pb_LoadData_UpdateBT.Text = Val(sPercentText).ToString() + "% Completed"
 
         Catch ex As Exception
-            Dim thisDate As Date = Now
-            sLogFile = thisDate.ToString.ToString + ", " + "GetBTAutoUpdateSymbolsDataMessage()_Exception Error, Message=" + ex.Message
-            AddUpdateLogger(sLogFile)
+            sLogEntry = Now.ToString + ", " + "GetBTAutoUpdateSymbolsDataMessage()_Exception Error, Message=" + ex.Message
+            AddUpdateLogger(sLogEntry)
         End Try
 
     End Sub

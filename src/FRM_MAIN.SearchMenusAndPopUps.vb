@@ -53,7 +53,6 @@ Partial Public Class FRM_MAIN
         Dim dtAdvSearch As New DataTable
         Dim bQuerySearchStatus As Boolean = False
         Dim frmSearchStatus As New FRM_LOADINGSTATUS
-        Dim sMessageBoxDialog As String
 
         Try
             'FIRST - Check that there is no search criteria...
@@ -101,7 +100,7 @@ Partial Public Class FRM_MAIN
             Logger(ex.Message)
             frmSearchStatus.Close()
             Cursor = Cursors.Default
-            sMessageBoxDialog = CInt(MessageBox.Show("The SQL command could not be complete!", "Command Failed", MessageBoxButtons.OK))
+            MessageBox.Show("The SQL command could not be complete!", "Command Failed", MessageBoxButtons.OK)
             lbl_BTAdvQuery.Text = "Last SQL command failed at " & Now.ToString
         End Try
 
@@ -186,17 +185,17 @@ Partial Public Class FRM_MAIN
 
         Dim header As New Collection
         Dim value As New Collection
-        Dim temptotalrowbefore As Integer
+        Dim iColumnCount As Integer
 
         Try
-            temptotalrowbefore = DGV_Main.Columns.Count
+            iColumnCount = DGV_Main.Columns.Count
 
             'Copy the values in HEADER and VALUE collections - displaying only one row at a time...
             'The row entered is not selected yet when this event is raised.
             For r = 0 To (DGV_Main.RowCount - 1)
                 If Not (r < 0) Then
                     If r = e.RowIndex Then
-                        For c = 0 To (temptotalrowbefore - 1)
+                        For c = 0 To (iColumnCount - 1)
                             header.Add(DGV_Main.Columns(c).HeaderCell.Value.ToString)
                             value.Add(Convert.ToString(DGV_Main.Rows(r).Cells(c).Value))
                         Next c
@@ -219,9 +218,7 @@ Partial Public Class FRM_MAIN
         ' ======================================================================================
 
         Dim dt As DataTable = New DataTable
-        Dim ds As DataSet = New DataSet
         Dim x As Integer
-        Dim a() As String
 
         Try
             dt.Columns.Add("Header")
@@ -232,9 +229,8 @@ Partial Public Class FRM_MAIN
 
                 dataarray(0) = header(x)
                 dataarray(1) = value(x)
-                a = dataarray
 
-                dt.Rows.Add(a)
+                dt.Rows.Add(dataarray)
             Next
 
             DGV_SingleView.DataSource = dt
@@ -269,11 +265,10 @@ Partial Public Class FRM_MAIN
 
     Private Sub btn_SaveAdvanceSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_SaveAdvanceSearch.Click
 
-        Dim msgBoxStatus As String
         Dim SearchString As String = Trim(Me.rtxt_Search.Text)
 
         If SearchString = "" Then
-            msgBoxStatus = MsgBox("Please enter search criteria to save!", MsgBoxStyle.OkOnly, "Save Search")
+            MsgBox("Please enter search criteria to save!", MsgBoxStyle.OkOnly, "Save Search")
         Else
             SaveSQLCommand(SearchString)
         End If
@@ -282,11 +277,10 @@ Partial Public Class FRM_MAIN
 
     Private Sub btn_SaveAdvanceSQLCommand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_SaveAdvanceSQLCommand.Click
 
-        Dim msgBoxStatus As String
         Dim SearchString As String = Trim(Me.rtxt_SQLCommandLine.Text)
 
         If SearchString = "" Then
-            msgBoxStatus = MsgBox("Please enter search criteria to save!", MsgBoxStyle.OkOnly, "Save Search")
+            MsgBox("Please enter search criteria to save!", MsgBoxStyle.OkOnly, "Save Search")
         Else
             SaveSQLCommand(SearchString)
         End If
@@ -296,16 +290,16 @@ Partial Public Class FRM_MAIN
     Private Sub dgSplit_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgSplit.MouseClick
 
         Dim p As Point
-        Dim rtslct As Integer
+        Dim iRow As Integer
         Dim iSplitTableStockRowCount As Integer = dgSplit.Rows.Count
 
         Try
             If (e.Button = Windows.Forms.MouseButtons.Right) Then
                 If iSplitTableStockRowCount >= 2 Then
                     dgSplitTableSelectedItems = New Collection
-                    For rtslct = 0 To (iSplitTableStockRowCount - 1)
-                        If dgSplit.Rows(rtslct).Selected = True Then
-                            dgSplitTableSelectedItems.Add(Trim(dgSplit.Rows(rtslct).Cells(0).Value.ToString))
+                    For iRow = 0 To (iSplitTableStockRowCount - 1)
+                        If dgSplit.Rows(iRow).Selected = True Then
+                            dgSplitTableSelectedItems.Add(Trim(dgSplit.Rows(iRow).Cells(0).Value.ToString))
                         End If
                     Next
                     p.X = e.X - 250
@@ -415,10 +409,10 @@ Partial Public Class FRM_MAIN
     End Sub
 
     Private Sub btn_ShowBasicTableData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ShowBasicTableData.Click
-        Dim dtADV As New DataTable
+        Dim dtBasic As New DataTable
 
-        dtADV = LoadDataTable(sBASICTABLE)
-        DGV_Advance.DataSource = dtADV
+        dtBasic = LoadDataTable(sBASICTABLE)
+        DGV_Advance.DataSource = dtBasic
     End Sub
 
 #Region " >>Declarations - Window Taskbar Buttons >>  "
@@ -464,7 +458,7 @@ Partial Public Class FRM_MAIN
         Dim s As String
 
         If dgSplitTableSelectedItems.Count >= 1 Then
-            s = CInt(MessageBox.Show("Permanently delete the selection?", "Confirm Deletion", MessageBoxButtons.YesNo))
+            s = MessageBox.Show("Permanently delete the selection?", "Confirm Deletion", MessageBoxButtons.YesNo)
             If s = vbYes Then
                 frmLoadingStatusDialog.Show()
                 frmLoadingStatusDialog.Refresh()
@@ -481,7 +475,7 @@ Partial Public Class FRM_MAIN
                 dgSplit.Focus()
             End If
         Else
-            s = CInt(MessageBox.Show("Please make a selection to delete!", "Invalid Delete Selection", MessageBoxButtons.OK))
+            MessageBox.Show("Please make a selection to delete!", "Invalid Delete Selection", MessageBoxButtons.OK)
         End If
 
     End Sub
@@ -489,7 +483,6 @@ Partial Public Class FRM_MAIN
     Private Sub at_PopUpMenu_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles at_PopUpMenu_Delete.Click
         Dim dt As New DataTable
         Dim cSelectedStockList As New Collection
-        Dim frmLoadingStatusDialog As New FRM_LOADINGSTATUS
         Dim iTotalRowCount As Integer
         Dim rcnt As Integer
         Dim s As String
@@ -516,7 +509,7 @@ Partial Public Class FRM_MAIN
 
                 'Verify the number will be transfered...
                 If iSelectedStocksCount >= 1 Then
-                    s = CInt(MessageBox.Show("Permanently delete the selection?", "Confirm Deletion", MessageBoxButtons.YesNo))
+                    s = MessageBox.Show("Permanently delete the selection?", "Confirm Deletion", MessageBoxButtons.YesNo)
                     If s = vbYes Then
 
                         Dim delete_selected_items As New ClassDeleteTableSelection("at_PopUpMenu_DeleteSelection_Click", TableName, cSelectedStockList)
@@ -528,7 +521,7 @@ Partial Public Class FRM_MAIN
 
                     End If
                 Else
-                    s = CInt(MessageBox.Show("Please make a selection to delete!", "Invalid Delete Selection", MessageBoxButtons.OK))
+                    MessageBox.Show("Please make a selection to delete!", "Invalid Delete Selection", MessageBoxButtons.OK)
                     Exit Sub
                 End If
             End If
@@ -538,7 +531,7 @@ Partial Public Class FRM_MAIN
 
     End Sub
 
-    Private Sub at_PopUpMenu_Export_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles at_PopUpMenu_Export.Click
+    Private Sub at_PopUpMenu_Export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles at_PopUpMenu_Export.Click
         ExportToCSVFile(DGV_Advance)
     End Sub
 

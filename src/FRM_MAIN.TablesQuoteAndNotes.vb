@@ -21,11 +21,8 @@ Partial Public Class FRM_MAIN
     ''' </summary>
     Sub GetATAutoUpdateSymbolsDataMessage(ByVal DT As String, ByVal ThreadName As String, ByVal Symbol As String, ByVal Index As Integer, ByVal Message As String, ByVal Note As String)
 
-        Dim sLogMessage, sMessage, sProgress As String
-        Dim iProgress As New Integer
-
-        iProgress = 0
-        sMessage = Nothing
+        Dim sLogMessage, sProgress As String
+        Dim iProgress As Integer
 
         ' VB "/" divides as Double, and the result is rounded into the Integer. So Index 1 of 3
         ' gives 33.33, stored as 33. If iATAutoUpdateSymbols is zero, the result is infinite or
@@ -85,12 +82,10 @@ Partial Public Class FRM_MAIN
             End If
 
             pb_LoadData_UpdateAT.Position = Val(sProgress)
-            pb_LoadData_UpdateAT.Text = (Val(sProgress)).ToString & "% Completed"
+            pb_LoadData_UpdateAT.Text = Val(sProgress).ToString & "% Completed"
 
         Catch ex As Exception
-            Dim dtCurrentDateTime As DateTime = Now
-
-            sLogMessage = dtCurrentDateTime.ToString.ToString & ", " & "GetATAutoUpdateSymbolsDataMessage()_Exception Error, " & _
+            sLogMessage = Now.ToString & ", " & "GetATAutoUpdateSymbolsDataMessage()_Exception Error, " & _
                 "Message=" & ex.Message
             AddUpdateLogger(sLogMessage)
         End Try
@@ -160,9 +155,7 @@ Partial Public Class FRM_MAIN
             LoadDataTable = dt
 
         Catch ex As Exception
-            Dim dtCurrentDateTime As DateTime = Now
-
-            sMessage = dtCurrentDateTime.ToString.ToString & ", " & "LoadStockTable()_Exception Error, " & _
+            sMessage = Now.ToString & ", " & "LoadStockTable()_Exception Error, " & _
                 "Message=" & ex.Message
             Logger(sMessage)
             fbFrm_LoadingStatus.Close()
@@ -200,9 +193,7 @@ Partial Public Class FRM_MAIN
             LoadSplitDataTable = dt
 
         Catch ex As Exception
-            Dim dtCurrentDateTime As DateTime = Now
-
-            sMessage = dtCurrentDateTime.ToString.ToString & ", " & "LoadSplitDataTable()_Exception Error, " & _
+            sMessage = Now.ToString & ", " & "LoadSplitDataTable()_Exception Error, " & _
                 "Message=" & ex.Message
             Logger(sMessage)
 
@@ -241,9 +232,7 @@ Partial Public Class FRM_MAIN
 
 
         Catch ex As Exception
-            Dim dtCurrentDateTime As DateTime = Now
-
-            sMessage = dtCurrentDateTime.ToString.ToString & ", " & "FRM_MAIN_Load()_Exception Error, " & _
+            sMessage = Now.ToString & ", " & "FRM_MAIN_Load()_Exception Error, " & _
                "Message=" & ex.Message
             Logger(sMessage)
         End Try
@@ -411,10 +400,6 @@ Partial Public Class FRM_MAIN
 
     Private Sub DGV_SingleView_MouseClick(sender As Object, e As MouseEventArgs) Handles DGV_SingleView.MouseClick
         Dim p As New Point
-        Dim iRowCount As Integer
-
-        iRowCount = DGV_SingleView.RowCount
-
 
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
@@ -568,9 +553,8 @@ Partial Public Class FRM_MAIN
     Private Sub txt_Quote_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_Quote.KeyPress
 
         Try
-            ' ChrW(13) is Enter, so pressing it in the box takes the same path as clicking the
-            ' button.
-            If e.KeyChar = ChrW(13) Then btn_GetQuote.PerformClick()
+            ' Enter in the box takes the same path as clicking the button.
+            If e.KeyChar = ControlChars.Cr Then btn_GetQuote.PerformClick()
 
         Catch ex As Exception
             Logger("txt_Quote_KeyPress()_Exception Error=" & ex.Message)
@@ -650,7 +634,6 @@ Partial Public Class FRM_MAIN
     ''' </summary>
     Sub LoadNotes()
         Dim sNotes As String
-        Dim sResult As String
 
         Try
 
@@ -659,7 +642,7 @@ Partial Public Class FRM_MAIN
             sNotes = ReadNotesFile(sNotesFileLocation).ToString
 
             If sNotes = Nothing Then
-                sResult = MessageBox.Show("No notes available at this time.", "Notes", MessageBoxButtons.OK).ToString
+                MessageBox.Show("No notes available at this time.", "Notes", MessageBoxButtons.OK)
             Else
 
                 rtxt_Notes.Text = sNotes
@@ -688,7 +671,7 @@ Partial Public Class FRM_MAIN
 
     Private Sub TabControl1_MouseClick(sender As Object, e As MouseEventArgs) Handles TabControl1.Click
 
-        Dim SplitdTable As New DataTable, sMonthYear As String
+        Dim sMonthYear As String
         Dim dt As DateTime
 
         Try

@@ -13,13 +13,11 @@ Partial Public Class FRM_MAIN
         Dim SQLCmd As New FbCommand
         Dim sSQLCommand As String
         Dim sResult As String
-        Dim sBT As String
 
         Try
             sResult = MessageBox.Show("Delete ALL records from the Basic Table?", "Confirm Deletion", MessageBoxButtons.YesNo)
             If sResult = vbYes Then
-                sBT = sBASICTABLE
-                sSQLCommand = "DELETE FROM " & sBT
+                sSQLCommand = "DELETE FROM " & sBASICTABLE
 
                 With SQLCmd
                     .Connection = New FbConnection(SQLConnectionString)
@@ -43,13 +41,11 @@ Partial Public Class FRM_MAIN
         Dim SQLCmd As New FbCommand
         Dim sSQLCommand As String
         Dim sResult As String
-        Dim sAT As String
 
         Try
             sResult = MessageBox.Show("Delete ALL records from the Advance Table?", "Confirm Deletion", MessageBoxButtons.YesNo)
             If sResult = vbYes Then
-                sAT = sADVANCETABLE
-                sSQLCommand = "DELETE FROM " & sAT
+                sSQLCommand = "DELETE FROM " & sADVANCETABLE
 
                 With SQLCmd
                     .Connection = New FbConnection(SQLConnectionString)
@@ -103,14 +99,13 @@ Partial Public Class FRM_MAIN
 
     Private Sub btn_RunAdvanceSQLCommand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_RunAdvanceSQLCommand.Click
         Dim dt As New DataTable
-        Dim ds As DataSet
         Dim da As New FbDataAdapter
         Dim sSQLCommand As String
         Dim sResult As String
         Dim SQLCmd As New FbCommand
         Dim searchSQLCommand As String
-        Dim bbFrmDisplayResult As FRM_LOADINGSTATUS
-        bbFrmDisplayResult = New FRM_LOADINGSTATUS()
+        Dim frmLoadingStatus As FRM_LOADINGSTATUS
+        frmLoadingStatus = New FRM_LOADINGSTATUS()
 
         sSQLCommand = Trim(rtxt_SQLCommandLine.Text)
 
@@ -122,8 +117,8 @@ Partial Public Class FRM_MAIN
             If sSQLCommand.StartsWith("SELECT") Or sSQLCommand.StartsWith("Select") Or sSQLCommand.StartsWith("select") Then
 
                 searchSQLCommand = sSQLCommand
-                bbFrmDisplayResult.Show()
-                bbFrmDisplayResult.Refresh()
+                frmLoadingStatus.Show()
+                frmLoadingStatus.Refresh()
                 Cursor = Cursors.WaitCursor
 
                 With SQLCmd
@@ -137,14 +132,14 @@ Partial Public Class FRM_MAIN
                 End With
 
                 DGV_Advance.DataSource = dt
-                bbFrmDisplayResult.Close()
+                frmLoadingStatus.Close()
                 Cursor = Cursors.Default
                 lbl_AdvancedToolMessage.Text = "Last SQL command completed successfully at " & Now.ToString
             Else
                 searchSQLCommand = sSQLCommand
                 Try
-                    bbFrmDisplayResult.Show()
-                    bbFrmDisplayResult.Refresh()
+                    frmLoadingStatus.Show()
+                    frmLoadingStatus.Refresh()
                     Cursor = Cursors.WaitCursor
 
                     With SQLCmd
@@ -158,14 +153,14 @@ Partial Public Class FRM_MAIN
                     End With
 
                     DGV_Advance.DataSource = dt
-                    bbFrmDisplayResult.Close()
+                    frmLoadingStatus.Close()
                     Cursor = Cursors.Default
                     lbl_AdvancedToolMessage.Text = "Last SQL command completed successfully at " & Now.ToString
                 Catch ex As Exception
                     Logger(ex.Message)
                     If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
                     sResult = MessageBox.Show("The SQL command could not be complete!", "Command Failed", MessageBoxButtons.OK)
-                    bbFrmDisplayResult.Close()
+                    frmLoadingStatus.Close()
                     Cursor = Cursors.Default
                     lbl_AdvancedToolMessage.Text = "Last SQL command failed at " & Now.ToString
                     Exit Sub
@@ -176,7 +171,7 @@ Partial Public Class FRM_MAIN
             Logger("btn_RunAdvanceSQLCommand_Click()_Exception Error=" & ex.Message)
             If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
             sResult = MessageBox.Show("The SQL command could not be complete!", "Command Failed", MessageBoxButtons.OK)
-            bbFrmDisplayResult.Close()
+            frmLoadingStatus.Close()
             Cursor = Cursors.Default
             lbl_AdvancedToolMessage.Text = "Last SQL command failed at " & Now.ToString
         End Try
@@ -268,11 +263,9 @@ Partial Public Class FRM_MAIN
 
     Private Sub btn_AdvancedTools_ShowDBTables_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_AdvancedTools_ShowDBTables.Click
         Dim SQLCmd As New FbCommand
-        Dim SQLConn As New FbConnection(SQLConnectionString)
         Dim ds As New DataSet
         Dim da As New FbDataAdapter
         Dim showTablesSQLCommand As String
-        Dim searchSQLCommand As String
 
         Try
             showTablesSQLCommand = Trim("SELECT RDB$RELATION_NAME FROM RDB$RELATIONS WHERE RDB$SYSTEM_FLAG = 0 AND RDB$VIEW_BLR IS NULL ORDER BY RDB$RELATION_NAME")
@@ -300,9 +293,6 @@ Partial Public Class FRM_MAIN
     Private Sub btn_ShowAllBTData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ShowAllBTData.Click
         Dim dt As New DataTable
         Dim sResult As String
-        Dim sHistoricalData As String
-        Dim sStockPrice15 As String
-        Dim sTableCaption As String
 
         TableName = Trim(cb_TableName.Text)
 
@@ -340,11 +330,10 @@ Partial Public Class FRM_MAIN
         Dim Criteria1 As QuickDataTableQuery
         Dim Criteria2 As QuickDataTableQuery
         Dim Criteria3 As QuickDataTableQuery
-        Dim sSQLCommand As String = Nothing
         Dim SQLCmd As New FbCommand
         Dim dt As New DataTable
-        Dim bbFrmDisplayResult As FRM_LOADINGSTATUS
-        bbFrmDisplayResult = New FRM_LOADINGSTATUS()
+        Dim frmLoadingStatus As FRM_LOADINGSTATUS
+        frmLoadingStatus = New FRM_LOADINGSTATUS()
         searchTableName = Trim(cb_TableName.Text)
 
         Try
@@ -372,18 +361,18 @@ Partial Public Class FRM_MAIN
 
                             With SQLCmd
                                 .CommandText = "SELECT * FROM " & """" & searchTableName & """" & " WHERE " & vbCrLf & sCriteria1 & vbCrLf & sCriteria2 & vbCrLf & sCriteria3
-                                bbFrmDisplayResult.Show()
-                                bbFrmDisplayResult.Refresh()
+                                frmLoadingStatus.Show()
+                                frmLoadingStatus.Refresh()
                                 Cursor = Cursors.WaitCursor
                                 dt = GetBasicQueryResult(.CommandText)
                                 If dt.Rows.Count <= 0 Then
                                     lbl_BTSQLCommandResult.Text = "Search Returned No Matching Result. " & Now.ToString
                                     DGV_Main.DataSource = dt
-                                    bbFrmDisplayResult.Close()
+                                    frmLoadingStatus.Close()
                                     Cursor = Cursors.Default
                                     Exit Sub
                                 Else
-                                    bbFrmDisplayResult.Close()
+                                    frmLoadingStatus.Close()
                                     Cursor = Cursors.Default
                                     DGV_Main.DataSource = dt
                                     lbl_BTSQLCommandResult.Text = "Last SQL command completed successfully at " & Now.ToString
@@ -408,18 +397,18 @@ Partial Public Class FRM_MAIN
                         sCriteria2 = """" & Criteria2.qtq_attribute & """" & " " & Criteria2.qtq_operator & " " & Criteria2.qtq_value
                         With SQLCmd
                             .CommandText = "SELECT * FROM " & """" & searchTableName & """" & " WHERE " & vbCrLf & sCriteria1 & vbCrLf & sCriteria2
-                            bbFrmDisplayResult.Show()
-                            bbFrmDisplayResult.Refresh()
+                            frmLoadingStatus.Show()
+                            frmLoadingStatus.Refresh()
                             Cursor = Cursors.WaitCursor
                             dt = GetBasicQueryResult(.CommandText)
                             If dt.Rows.Count <= 0 Then
                                 lbl_BTSQLCommandResult.Text = "Search Returned No Matching Result. " & Now.ToString
                                 DGV_Main.DataSource = dt
-                                bbFrmDisplayResult.Close()
+                                frmLoadingStatus.Close()
                                 Cursor = Cursors.Default
                                 Exit Sub
                             Else
-                                bbFrmDisplayResult.Close()
+                                frmLoadingStatus.Close()
                                 Cursor = Cursors.Default
                                 DGV_Main.DataSource = dt
                                 lbl_BTSQLCommandResult.Text = "Last SQL command completed successfully at " & Now.ToString
@@ -438,18 +427,18 @@ Partial Public Class FRM_MAIN
                     sCriteria1 = """" & Criteria1.qtq_attribute & """" & " " & Criteria1.qtq_operator & " " & Criteria1.qtq_value
                     With SQLCmd
                         .CommandText = "SELECT * FROM " & """" & searchTableName & """" & " WHERE " & vbCrLf & sCriteria1
-                        bbFrmDisplayResult.Show()
-                        bbFrmDisplayResult.Refresh()
+                        frmLoadingStatus.Show()
+                        frmLoadingStatus.Refresh()
                         Cursor = Cursors.WaitCursor
                         dt = GetBasicQueryResult(.CommandText)
                         If dt.Rows.Count <= 0 Then
                             lbl_BTSQLCommandResult.Text = "Search Returned No Matching Result. " & Now.ToString
                             DGV_Main.DataSource = dt
-                            bbFrmDisplayResult.Close()
+                            frmLoadingStatus.Close()
                             Cursor = Cursors.Default
                             Exit Sub
                         Else
-                            bbFrmDisplayResult.Close()
+                            frmLoadingStatus.Close()
                             Cursor = Cursors.Default
                             DGV_Main.DataSource = dt
                             lbl_BTSQLCommandResult.Text = "Last SQL command completed successfully at " & Now.ToString
@@ -467,13 +456,10 @@ Partial Public Class FRM_MAIN
             DGV_Main.Focus()
 
         Catch ex As Exception
-            Dim exMessage As String
-            Dim strMessageBoxInput As String
-            exMessage = "bt_RunBTBasicQuery_Click()_Exception Error=" & ex.Message.ToString
-            Logger(exMessage)
-            bbFrmDisplayResult.Close()
+            Logger("bt_RunBTBasicQuery_Click()_Exception Error=" & ex.Message)
+            frmLoadingStatus.Close()
             Cursor = Cursors.Default
-            strMessageBoxInput = MessageBox.Show("One or more search criteria may be missing or invalid.", "Missing or Invalid Criteria", MessageBoxButtons.OK).ToString()
+            MessageBox.Show("One or more search criteria may be missing or invalid.", "Missing or Invalid Criteria", MessageBoxButtons.OK)
             lbl_BTSQLCommandResult.Text = "The SQL command failed at " & Now.ToString
         End Try
     End Sub
@@ -489,9 +475,8 @@ Partial Public Class FRM_MAIN
         Dim ResultPrompt As String
         Dim selectedstock As String
         Dim tShares As New Collection
-        Dim iSharescount As Integer = 0
-        Dim bbFrmDisplayResult As FRM_LOADINGSTATUS
-        bbFrmDisplayResult = New FRM_LOADINGSTATUS()
+        Dim frmLoadingStatus As FRM_LOADINGSTATUS
+        frmLoadingStatus = New FRM_LOADINGSTATUS()
         Dim delstocks As ClassDeleteTableSelection
 
         TableName = Trim(cb_TableName.Text)
