@@ -62,8 +62,8 @@ Public Class ClassAddUpdateSymbolsData
         Dim sError As String = "None"
         ' One reader instance serves every symbol; its status and error are read back after each
         ' call.
-        Dim m_ClassGetBTSymbolData = New ClassGetBTSymbolData(Nothing, 0, iCode, sError)
-        Dim m_ClassGetATSymbolData = New ClassGetATSymbolData(Nothing, 0, iCode, sError)
+        Dim oGetBTSymbolData = New ClassGetBTSymbolData(Nothing, 0, iCode, sError)
+        Dim oGetATSymbolData = New ClassGetATSymbolData(Nothing, 0, iCode, sError)
 
         Try
 
@@ -78,10 +78,10 @@ Public Class ClassAddUpdateSymbolsData
                         m_Index = i
                         m_Symbol = main_StockList(i)
 
-                        m_ClassGetBTSymbolData.GetBasicTableSymbolBasicData(m_Symbol, m_Index)
+                        oGetBTSymbolData.GetBasicTableSymbolBasicData(m_Symbol, m_Index)
 
-                        sError = m_ClassGetBTSymbolData.m_ErrorMessage
-                        iCode = m_ClassGetBTSymbolData.m_StatusCode
+                        sError = oGetBTSymbolData.m_ErrorMessage
+                        iCode = oGetBTSymbolData.m_StatusCode
 
                         ' Status 0 means failed, 1 already present, 2 completed; any other code is
                         ' also reported as failed.
@@ -98,7 +98,7 @@ Public Class ClassAddUpdateSymbolsData
                         End Select
 
                     Next
-                    m_ClassGetBTSymbolData = Nothing
+                    oGetBTSymbolData = Nothing
 
                 Case "ADVANCETABLE"
 
@@ -108,10 +108,10 @@ Public Class ClassAddUpdateSymbolsData
                         m_Symbol = main_StockList(i)
 
                         'test check for create /add input data into table ADVANCE TABLE
-                        m_ClassGetATSymbolData.GetAdvanceTableSymbolBasicData(m_Symbol, m_Index)
+                        oGetATSymbolData.GetAdvanceTableSymbolBasicData(m_Symbol, m_Index)
 
-                        iCode = m_ClassGetATSymbolData.m_StatusCode
-                        sError = m_ClassGetATSymbolData.m_ErrorMessage
+                        iCode = oGetATSymbolData.m_StatusCode
+                        sError = oGetATSymbolData.m_ErrorMessage
 
                         Select Case iCode
 
@@ -126,7 +126,7 @@ Public Class ClassAddUpdateSymbolsData
                         End Select
 
                     Next
-                    m_ClassGetATSymbolData = Nothing
+                    oGetATSymbolData = Nothing
 
             End Select
 
