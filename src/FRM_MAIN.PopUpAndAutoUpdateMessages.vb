@@ -88,8 +88,8 @@ Partial Public Class FRM_MAIN
     End Sub
     ''' <summary>
     ''' Same steps as the add report, but for the update job. It uses iATTotalPopUpUpdateSymbols as
-    ''' the denominator, pb_Main_UpdateJob for progress, and bt_PopUpMenu_UpdateSymbolsData for the caption.
-    ''' It must run on the UI thread.
+    ''' the denominator, pb_Main_UpdateJob for progress, and bt_PopUpMenu_UpdateSymbolsData for the
+    ''' caption. It must run on the UI thread.
     ''' </summary>
     Public Sub GetATPopUpUpdateSymbolsDataMessage(ByVal DT As String, ByVal ThreadName As String, ByVal Symbol As String, ByVal Index As Integer, ByVal Message As String, ByVal Note As String)
 
