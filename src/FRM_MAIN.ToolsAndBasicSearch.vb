@@ -26,14 +26,14 @@ Partial Public Class FRM_MAIN
                     .ExecuteNonQuery()
                     .Connection.Close()
                 End With
-                sResult = MessageBox.Show("The command completed successfully.", "Deletion Completed", MessageBoxButtons.OK)
+                MessageBox.Show("The command completed successfully.", "Deletion Completed", MessageBoxButtons.OK)
             Else
                 Exit Sub
             End If
         Catch ex As Exception
             Logger("btn_DeleteBasicTableData_Click()_Exception Error=" & ex.Message)
             If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
-            sResult = MessageBox.Show("The command could not be completed!", "Deletion Failed", MessageBoxButtons.OK)
+            MessageBox.Show("The command could not be completed!", "Deletion Failed", MessageBoxButtons.OK)
         End Try
     End Sub
 
@@ -54,14 +54,14 @@ Partial Public Class FRM_MAIN
                     .ExecuteNonQuery()
                     .Connection.Close()
                 End With
-                sResult = MessageBox.Show("The command completed successfully.", "Deletion Completed", MessageBoxButtons.OK)
+                MessageBox.Show("The command completed successfully.", "Deletion Completed", MessageBoxButtons.OK)
             Else
                 Exit Sub
             End If
         Catch ex As Exception
             Logger("btn_DeleteAdvanceTableData_Click()_Exception Error=" & ex.Message)
             If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
-            sResult = MessageBox.Show("The command could not be completed!", "Deletion Failed", MessageBoxButtons.OK)
+            MessageBox.Show("The command could not be completed!", "Deletion Failed", MessageBoxButtons.OK)
         End Try
     End Sub
 
@@ -81,14 +81,14 @@ Partial Public Class FRM_MAIN
                     .ExecuteNonQuery()
                     .Connection.Close()
                 End With
-                sResult = MessageBox.Show("The command completed successfully.", "Deletion Completed", MessageBoxButtons.OK)
+                MessageBox.Show("The command completed successfully.", "Deletion Completed", MessageBoxButtons.OK)
             Else
                 Exit Sub
             End If
         Catch ex As Exception
             Logger("btn_DeleteSplitData_Click()_Exception Error=" & ex.Message)
             If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
-            sResult = MessageBox.Show("The command could not be completed!", "Deletion Failed", MessageBoxButtons.OK)
+            MessageBox.Show("The command could not be completed!", "Deletion Failed", MessageBoxButtons.OK)
         End Try
     End Sub
 
@@ -101,7 +101,6 @@ Partial Public Class FRM_MAIN
         Dim dt As New DataTable
         Dim da As New FbDataAdapter
         Dim sSQLCommand As String
-        Dim sResult As String
         Dim SQLCmd As New FbCommand
         Dim searchSQLCommand As String
         Dim frmLoadingStatus As FRM_LOADINGSTATUS
@@ -111,7 +110,7 @@ Partial Public Class FRM_MAIN
 
         Try
             If sSQLCommand = "" Or sSQLCommand.Length <= 0 Then
-                sResult = MessageBox.Show("SQL command not valid or empty!", "Invalid Command", MessageBoxButtons.OK)
+                MessageBox.Show("SQL command not valid or empty!", "Invalid Command", MessageBoxButtons.OK)
                 Exit Sub
             End If
             If sSQLCommand.StartsWith("SELECT") Or sSQLCommand.StartsWith("Select") Or sSQLCommand.StartsWith("select") Then
@@ -159,7 +158,7 @@ Partial Public Class FRM_MAIN
                 Catch ex As Exception
                     Logger(ex.Message)
                     If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
-                    sResult = MessageBox.Show("The SQL command could not be complete!", "Command Failed", MessageBoxButtons.OK)
+                    MessageBox.Show("The SQL command could not be complete!", "Command Failed", MessageBoxButtons.OK)
                     frmLoadingStatus.Close()
                     Cursor = Cursors.Default
                     lbl_AdvancedToolMessage.Text = "Last SQL command failed at " & Now.ToString
@@ -170,7 +169,7 @@ Partial Public Class FRM_MAIN
         Catch ex As Exception
             Logger("btn_RunAdvanceSQLCommand_Click()_Exception Error=" & ex.Message)
             If SQLCmd.Connection IsNot Nothing Then SQLCmd.Connection.Close()
-            sResult = MessageBox.Show("The SQL command could not be complete!", "Command Failed", MessageBoxButtons.OK)
+            MessageBox.Show("The SQL command could not be complete!", "Command Failed", MessageBoxButtons.OK)
             frmLoadingStatus.Close()
             Cursor = Cursors.Default
             lbl_AdvancedToolMessage.Text = "Last SQL command failed at " & Now.ToString
@@ -230,26 +229,24 @@ Partial Public Class FRM_MAIN
 #Region " Backup/Restore Database "
 
     Private Sub btn_BackupDatabase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_BackupDatabase.Click
-        Dim sResult As String
         Dim bResult As Boolean
 
         bResult = BackupDatabaseFile()
         If bResult = True Then
-            sResult = MessageBox.Show("Database backup completed!", "Backup Completed", MessageBoxButtons.OK)
+            MessageBox.Show("Database backup completed!", "Backup Completed", MessageBoxButtons.OK)
         Else
-            sResult = MessageBox.Show("Unable to backup database.", "Database Backup Error", MessageBoxButtons.OK)
+            MessageBox.Show("Unable to backup database.", "Database Backup Error", MessageBoxButtons.OK)
         End If
     End Sub
 
     Private Sub btn_RestoreDatabase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_RestoreDatabase.Click
-        Dim sResult As String
         Dim bResult As Boolean
 
         bResult = RestoreDatabaseFile()
         If bResult = True Then
-            sResult = MessageBox.Show("Database restored successfully!", "Restore Completed", MessageBoxButtons.OK)
+            MessageBox.Show("Database restored successfully!", "Restore Completed", MessageBoxButtons.OK)
         Else
-            sResult = MessageBox.Show("Unable to restore database.", "Database Restore Error", MessageBoxButtons.OK)
+            MessageBox.Show("Unable to restore database.", "Database Restore Error", MessageBoxButtons.OK)
         End If
     End Sub
 
@@ -292,13 +289,12 @@ Partial Public Class FRM_MAIN
 
     Private Sub btn_ShowAllBTData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ShowAllBTData.Click
         Dim dt As New DataTable
-        Dim sResult As String
 
         TableName = Trim(cb_TableName.Text)
 
         Try
             If TableName = "" Then
-                sResult = MessageBox.Show("Please select data source!", "Data source", MessageBoxButtons.OK)
+                MessageBox.Show("Please select data source!", "Data source", MessageBoxButtons.OK)
                 Exit Sub
             End If
 
@@ -475,8 +471,6 @@ Partial Public Class FRM_MAIN
         Dim ResultPrompt As String
         Dim selectedstock As String
         Dim tShares As New Collection
-        Dim frmLoadingStatus As FRM_LOADINGSTATUS
-        frmLoadingStatus = New FRM_LOADINGSTATUS()
         Dim delstocks As ClassDeleteTableSelection
 
         TableName = Trim(cb_TableName.Text)
@@ -504,7 +498,7 @@ Partial Public Class FRM_MAIN
                         DGV_Main.Focus()
                     End If
                 Else
-                    ResultPrompt = MessageBox.Show("Please make a selection to delete!", "Invalid Delete Selection", MessageBoxButtons.OK)
+                    MessageBox.Show("Please make a selection to delete!", "Invalid Delete Selection", MessageBoxButtons.OK)
                     Exit Sub
                 End If
             End If

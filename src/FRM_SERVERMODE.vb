@@ -12,7 +12,6 @@ Public Class FRM_SERVERMODE
         ' /////////////////////// CANCEL VB SCRIPT---////////////////////////// 
 
         Dim LogString As String = Nothing
-        Dim answer As String
 
         Try
 
@@ -37,8 +36,8 @@ Public Class FRM_SERVERMODE
             Call Logger(LogString)
 
             ' Display a short message to inform the user.
-            answer = MessageBox.Show("btn_ConfigureServerMode_Cancel_Click()_Exception Error" & "=" & ex.Message, _
-            "Exception Error", MessageBoxButtons.OK).ToString
+            MessageBox.Show("btn_ConfigureServerMode_Cancel_Click()_Exception Error" & "=" & ex.Message, _
+            "Exception Error", MessageBoxButtons.OK)
             Exit Sub
 
         End Try
@@ -47,7 +46,6 @@ Public Class FRM_SERVERMODE
     Private Sub btn_ConfigureServerMode_OK_Click(sender As Object, e As EventArgs) Handles btn_ConfigureServerMode_OK.Click
         ' /////////////////////// OK VB SCRIPT---////////////////////////// 
         Dim LogString As String = Nothing
-        Dim answer As String
 
         Dim MyFbCommand As FirebirdSql.Data.FirebirdClient.FbCommand = Nothing
         Dim OldServerMode As String = ServerMode
@@ -131,8 +129,8 @@ Public Class FRM_SERVERMODE
             Call Logger(LogString)
 
             ' Display a short message to inform the user.
-            answer = MessageBox.Show("btn_ConfigureServerMode_OK_Click()_Exception Error" & "=" & ex.Message, _
-            "Exception Error", MessageBoxButtons.OK).ToString
+            MessageBox.Show("btn_ConfigureServerMode_OK_Click()_Exception Error" & "=" & ex.Message, _
+            "Exception Error", MessageBoxButtons.OK)
             Exit Sub
 
         End Try
@@ -142,7 +140,6 @@ Public Class FRM_SERVERMODE
         ' FORM LOADING VB SCRIPT 
 
         Dim LogString As String = Nothing
-        Dim answer As String
         Dim ServerModeString As String
         ' The mode is read through whatever SQLConnectionString is current when the form opens.
         Dim myFbConn As New FirebirdSql.Data.FirebirdClient.FbConnection(SQLConnectionString)
@@ -179,8 +176,8 @@ Public Class FRM_SERVERMODE
             Call Logger(LogString)
 
             ' Display a short message to inform the user.
-            answer = MessageBox.Show("FRM_SERVERMODE_Load()_Exception Error" & "=" & ex.Message, _
-            "Exception Error", MessageBoxButtons.OK).ToString
+            MessageBox.Show("FRM_SERVERMODE_Load()_Exception Error" & "=" & ex.Message, _
+            "Exception Error", MessageBoxButtons.OK)
             Exit Sub
         End Try
     End Sub

@@ -72,7 +72,7 @@ Sub ExportToCSVFile(ByRef dgv As DataGridView)
                 outfile.Write(sb.ToString())
                 outfile.Flush()
                 outfile.Close()
-                Answer = MessageBox.Show("Data table exported to CSV file successfully!",
+                MessageBox.Show("Data table exported to CSV file successfully!",
                              "Export Completed",
                              MessageBoxButtons.OK)
             End Using
