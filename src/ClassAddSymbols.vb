@@ -113,12 +113,12 @@ Public Class ClassAddSymbols
             With sValue
                 ' The timestamp is stored as text in the current culture's date format.
                 .DateTime = Now.ToString
-                .StockSymbol = m_Symbol
+                .StockSymbol = UCase(m_Symbol)
             End With
             ' Double quotes make Firebird treat the table and column names as case-sensitive and
             ' allow the slash in "Date/Time".
             CntCom = New FbCommand("SELECT COUNT(*) FROM ""ADVANCETABLE"" WHERE ""Symbol"" = @Symbol", SQLConnection)
-            CntCom.Parameters.AddWithValue("@Symbol", m_Symbol)
+            CntCom.Parameters.AddWithValue("@Symbol", sValue.StockSymbol)
             SQLConnection.Open()
             Ret = CntCom.ExecuteScalar
             ' A count of 1 or more means the symbol is present; the insert is skipped.
@@ -151,10 +151,10 @@ Public Class ClassAddSymbols
             SetDefaultValues()
             With sValue
                 .DateTime = Now.ToString
-                .StockSymbol = m_Symbol
+                .StockSymbol = UCase(m_Symbol)
             End With
             CntCom = New FbCommand("SELECT COUNT(*) FROM ""BASICTABLE"" WHERE ""Symbol"" = @Symbol", SQLConnection)
-            CntCom.Parameters.AddWithValue("@Symbol", m_Symbol)
+            CntCom.Parameters.AddWithValue("@Symbol", sValue.StockSymbol)
             SQLConnection.Open()
             Ret = CntCom.ExecuteScalar
             If Not Ret < 1 Then

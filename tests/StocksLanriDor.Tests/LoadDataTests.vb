@@ -40,7 +40,7 @@ Public Class LoadDataTests
                          New With {.Button = CType(Main.btn_ATAddSymbols, Button), .Table = "ADVANCETABLE", .Label = CType(Main.lbl_ATAddSymbolsMessage, Label), .Source = CType(Main.lbl_ATAddSymbolsSource, Label)}}
             Exec("DELETE FROM """ & job.Table & """")
             Exec("INSERT INTO """ & job.Table & """ (""Symbol"") VALUES ('MSFT')")
-            Dim file = ListFile("IBM", "MSFT", "", "NOSUCH")
+            Dim file = ListFile("IBM", "msft", "", "NOSUCH")
             AddFromList(job.Button, file)
             Assert.Equal(file, OnUi(Function() job.Source.Text))
             Assert.Equal("Processed 3 of 3 (NOSUCH)", OnUi(Function() job.Label.Text))
@@ -48,7 +48,7 @@ Public Class LoadDataTests
             Assert.Equal(1, Scalar("SELECT COUNT(*) FROM """ & job.Table & """ WHERE ""Symbol"" = 'MSFT'"))
         Next
         Assert.Contains("IBM, COMPLETED (NEW)", MainLog())
-        Assert.Contains("MSFT, UPDATED (EXISTED)", MainLog())
+        Assert.Contains("msft, UPDATED (EXISTED)", MainLog())
     End Sub
 
     <Fact>
