@@ -313,8 +313,8 @@ Partial Public Class ClassGetATSymbolData
                                             ' without "-" raises an index error, which the outer
                                             ' Catch handles.
                                             strPart = strArray(1).Split(CChar("-"))
-                                            sValue.DayLow = Val(strPart(0))
-                                            sValue.DayHi = Val(strPart(1))
+                                            sValue.DayLow = Val(strPart(0).Replace(",", ""))
+                                            sValue.DayHi = Val(strPart(1).Replace(",", ""))
                                             strValues = Nothing
                                         End If
                                     Next
@@ -337,8 +337,8 @@ Partial Public Class ClassGetATSymbolData
                                             strValues = Nothing
                                         Else
                                             strPart = strArray(1).Split(CChar("-"))
-                                            sValue.FiftyTwoWeekLow = Val(strPart(0))
-                                            sValue.FiftyTwoWeekHi = Val(strPart(1))
+                                            sValue.FiftyTwoWeekLow = Val(strPart(0).Replace(",", ""))
+                                            sValue.FiftyTwoWeekHi = Val(strPart(1).Replace(",", ""))
                                             strValues = Nothing
                                         End If
                                     Next

@@ -377,8 +377,8 @@ Public Class ClassGetBTSymbolData
                                             ' 12.3 and 12.9. Text without "-" makes index 1 out of
                                             ' range and ends in the outer Catch.
                                             arrString2 = arrString(1).Split("-")
-                                            sValue.DayLow = Val(arrString2(0))
-                                            sValue.DayHi = Val(arrString2(1))
+                                            sValue.DayLow = Val(arrString2(0).Replace(",", ""))
+                                            sValue.DayHi = Val(arrString2(1).Replace(",", ""))
                                             strVal = Nothing
                                         End If
                                     Next k
@@ -399,8 +399,8 @@ Public Class ClassGetBTSymbolData
                                             ' low comes before "-" and the high after it, and text
                                             ' without "-" ends in the outer Catch.
                                             arrString2 = arrString(1).Split("-")
-                                            sValue.FiftyTwoWeekLow = Val(arrString2(0))
-                                            sValue.FiftyTwoWeekHi = Val(arrString2(1))
+                                            sValue.FiftyTwoWeekLow = Val(arrString2(0).Replace(",", ""))
+                                            sValue.FiftyTwoWeekHi = Val(arrString2(1).Replace(",", ""))
                                             strVal = Nothing
                                         End If
                                     Next k

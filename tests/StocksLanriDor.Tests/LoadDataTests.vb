@@ -87,7 +87,7 @@ Public Class LoadDataTests
         AddFromList(Main.btn_BTAddSymbolsData, ListFile("nvr"))
         Assert.Equal(1, Scalar("SELECT COUNT(*) FROM ""BASICTABLE"" WHERE ""Symbol"" = 'NVR'"))
         Assert.Equal("NVR, Inc. (NVR)", Column("BASICTABLE", "Company Name", "NVR"))
-        Assert.Equal({7650.0, 51.8}, {"Last Trade", "Change $"}.Select(Function(c) CDbl(Column("BASICTABLE", c, "NVR"))))
+        Assert.Equal({7650.0, 51.8, 7590.1, 7662.8}, {"Last Trade", "Change $", "Day's Low", "Day's Hi"}.Select(Function(c) CDbl(Column("BASICTABLE", c, "NVR"))))
         Assert.Equal("11:45AM EST", Column("BASICTABLE", "Trade Time", "NVR"))
         Assert.Equal("_Ticker Symbol Changed", Column("BASICTABLE", "Company Name", "SUNW"))
         Assert.Contains("SUNW, FAILED, ERRORMESSAGE = Symbol or Data Not Available.", MainLog(logged))
@@ -96,7 +96,7 @@ Public Class LoadDataTests
         AddFromList(Main.btn_ATAddSymbolsData, ListFile("nvr"))
         AddFromList(Main.btn_ATAddSymbolsData, ListFile("nvr"))
         Assert.Equal(1, Scalar("SELECT COUNT(*) FROM ""ADVANCETABLE"" WHERE ""Symbol"" = 'NVR'"))
-        Assert.Equal(7650.0, CDbl(Column("ADVANCETABLE", "Last Trade", "NVR")))
+        Assert.Equal({7650.0, 7590.1, 7662.8}, {"Last Trade", "Day's Low", "Day's Hi"}.Select(Function(c) CDbl(Column("ADVANCETABLE", c, "NVR"))))
         Assert.Equal("11:45AM EST", Column("ADVANCETABLE", "Trade Time", "NVR"))
         Assert.Equal({0.0, 310500.0, -120400.0, 95200.0, 40100.0}, {"Net Income Q4 (thousands $)", "NetCashFlowQ4 (thousands $)", "NetCashFlowQ3 (thousands $)", "NetCashFlowQ2 (thousands $)", "NetCashFlowQ1 (thousands $)"}.Select(Function(c) CDbl(Column("ADVANCETABLE", c, "NVR"))))
     End Sub
